@@ -1,0 +1,6 @@
+Option Explicit On
+
+Namespace My
+    Partial Friend Class MyApplication
+    End Class
+End Namespace
