@@ -223,9 +223,6 @@ Partial Class frmController
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         frmScoreboard.CloseScoreboard(New FormClosingEventArgs(CloseReason.UserClosing, False))
     End Sub
-    Private Sub btnShotClockStartStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        frmScoreboard.ShotClockStartStop()
-    End Sub
     Private Sub btnGameClock_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         frmScoreboard.GameClockSwitch()
     End Sub

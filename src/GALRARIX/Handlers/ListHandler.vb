@@ -19,7 +19,7 @@ Namespace GALRARIX.Handlers
         Dim m_CanClear As Boolean
         Dim m_UpDownKeysIncrementDecrement As Boolean
 
-        Dim m_oLEDNumbers As New List(Of GALRARIX.LED.LEDNumber)
+        Dim m_oLEDNumbers As New List(Of MD.LED.LEDNumber)
 
         Dim m_Enabled As Boolean = True
         Dim m_AllowUserInput As Boolean = True
@@ -67,7 +67,7 @@ Namespace GALRARIX.Handlers
 #Region "Public"
 
         ''' <summary>Adds a new LEDNumber object to our list</summary>
-        Public Sub AddLEDNumber(ByRef NewNumber As GALRARIX.LED.LEDNumber)
+        Public Sub AddLEDNumber(ByRef NewNumber As MD.LED.LEDNumber)
             ' Attaching a display twice would add a second KeyDown handler and process every key
             ' twice.
             If m_oLEDNumbers.Contains(NewNumber) Then Exit Sub
@@ -81,7 +81,7 @@ Namespace GALRARIX.Handlers
         End Sub
 
         ''' <summary>Removes an existing LEDNumber object from our list.</summary>
-        Public Sub RemoveLEDNumber(ByRef TheNumber As GALRARIX.LED.LEDNumber)
+        Public Sub RemoveLEDNumber(ByRef TheNumber As MD.LED.LEDNumber)
             ' Guards RemoveHandler so it only runs for displays this handler actually attached to.
             If Not m_oLEDNumbers.Contains(TheNumber) Then Exit Sub
 
@@ -199,7 +199,7 @@ Namespace GALRARIX.Handlers
 
         ''' <summary>Updates the display of all the LED.LEDNumber controls to the current value.</summary>
         Private Sub UpdateDisplay()
-            Dim oTheNumber As GALRARIX.LED.LEDNumber
+            Dim oTheNumber As MD.LED.LEDNumber
 
             For Each oTheNumber In m_oLEDNumbers
                 oTheNumber.Text = m_sCurVal

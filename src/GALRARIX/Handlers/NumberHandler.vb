@@ -19,7 +19,7 @@ Namespace GALRARIX.Handlers
         ''' All displays share one typed-digit buffer and one mode, so keys pressed on different
         ''' displays combine.
         ''' </summary>
-        Dim m_oLEDNumbers As New List(Of GALRARIX.LED.LEDNumber)
+        Dim m_oLEDNumbers As New List(Of MD.LED.LEDNumber)
 
         Dim m_Enabled As Boolean = True
         Dim m_AllowUserInput As Boolean = True
@@ -92,7 +92,7 @@ Namespace GALRARIX.Handlers
 #Region "Public"
 
         ''' <summary>Adds a new LEDNumber object to our list</summary>
-        Public Sub AddLEDNumber(ByRef NewNumber As GALRARIX.LED.LEDNumber)
+        Public Sub AddLEDNumber(ByRef NewNumber As MD.LED.LEDNumber)
             If m_oLEDNumbers.Contains(NewNumber) Then Exit Sub
 
             m_oLEDNumbers.Add(NewNumber)
@@ -103,7 +103,7 @@ Namespace GALRARIX.Handlers
         End Sub
 
         ''' <summary>Removes an existing LEDNumber object from our list.</summary>
-        Public Sub RemoveLEDNumber(ByRef TheNumber As GALRARIX.LED.LEDNumber)
+        Public Sub RemoveLEDNumber(ByRef TheNumber As MD.LED.LEDNumber)
             If Not m_oLEDNumbers.Contains(TheNumber) Then Exit Sub
 
             m_oLEDNumbers.Remove(TheNumber)
@@ -220,7 +220,7 @@ Namespace GALRARIX.Handlers
 
         ''' <summary>Updates the display of all the LED.LEDNumber controls to the current value.</summary>
         Private Sub UpdateDisplay()
-            Dim oTheNumber As GALRARIX.LED.LEDNumber
+            Dim oTheNumber As MD.LED.LEDNumber
 
             For Each oTheNumber In m_oLEDNumbers
                 oTheNumber.Text = m_sCurVal

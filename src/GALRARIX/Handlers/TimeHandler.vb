@@ -1,8 +1,8 @@
 Option Strict On
 Option Explicit On
 
-Imports GALRARIX.Timing
-Imports GALRARIX.LED
+Imports MD.Timing
+Imports MD.LED
 
 Namespace GALRARIX.Handlers
 Friend Class TimeHandler

@@ -1,0 +1,130 @@
+Option Strict On
+Option Explicit On
+
+Imports System.ComponentModel
+
+Namespace MD.Options
+    ''' <summary>
+    ''' Edits one line of text: a label and a text box. Text is the box's text, and TextChanged is
+    ''' raised whenever the box's text changes.
+    ''' </summary>
+    Public Class TextSelect
+        Inherits UserControl
+
+        Private m_oLabel As New Label
+        Private WithEvents m_oBox As New TextBox
+
+        Private m_lLabelWidth As Long = 100
+        Private m_lBoxWidth As Long = 100
+        ''' <summary>How far the form's automatic scaling has stretched the design widths.</summary>
+        Private m_sngScale As Single = 1
+
+        Public Sub New()
+            m_oLabel.TextAlign = ContentAlignment.MiddleLeft
+            Controls.Add(m_oLabel)
+            Controls.Add(m_oBox)
+            DoLayout()
+        End Sub
+
+        ''' <summary>The text in the box.</summary>
+        <Browsable(True), DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)> _
+        Public Overrides Property Text() As String
+            Get
+                Return m_oBox.Text
+            End Get
+            Set(ByVal value As String)
+                m_oBox.Text = value
+            End Set
+        End Property
+
+        ''' <summary>The text of the label left of the box.</summary>
+        Public Property TextLabel() As String
+            Get
+                Return m_oLabel.Text
+            End Get
+            Set(ByVal value As String)
+                m_oLabel.Text = value
+            End Set
+        End Property
+
+        ''' <summary>The width of the label; the box starts right after it.</summary>
+        Public Property LabelWidth() As Long
+            Get
+                Return m_lLabelWidth
+            End Get
+            Set(ByVal value As Long)
+                m_lLabelWidth = value
+                DoLayout()
+            End Set
+        End Property
+
+        ''' <summary>The width of the text box.</summary>
+        Public Property BoxWidth() As Long
+            Get
+                Return m_lBoxWidth
+            End Get
+            Set(ByVal value As Long)
+                m_lBoxWidth = value
+                DoLayout()
+            End Set
+        End Property
+
+        ''' <summary>The most characters the box takes.</summary>
+        Public Property MaxLength() As Integer
+            Get
+                Return m_oBox.MaxLength
+            End Get
+            Set(ByVal value As Integer)
+                m_oBox.MaxLength = value
+            End Set
+        End Property
+
+        ''' <summary>Where the box's selection starts.</summary>
+        Public Property SelectionStart() As Integer
+            Get
+                Return m_oBox.SelectionStart
+            End Get
+            Set(ByVal value As Integer)
+                m_oBox.SelectionStart = value
+            End Set
+        End Property
+
+        ''' <summary>How many characters of the box are selected.</summary>
+        Public Property SelectionLength() As Integer
+            Get
+                Return m_oBox.SelectionLength
+            End Get
+            Set(ByVal value As Integer)
+                m_oBox.SelectionLength = value
+            End Set
+        End Property
+
+        ''' <summary>DoLayout alone places the children, from the scaled design widths.</summary>
+        Protected Overrides ReadOnly Property ScaleChildren() As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
+        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+            If (specified And BoundsSpecified.Width) <> 0 Then m_sngScale *= factor.Width
+            MyBase.ScaleControl(factor, specified)
+        End Sub
+
+        Protected Overrides Sub OnResize(ByVal e As EventArgs)
+            MyBase.OnResize(e)
+            DoLayout()
+        End Sub
+
+        Private Sub m_oBox_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles m_oBox.TextChanged
+            OnTextChanged(EventArgs.Empty)
+        End Sub
+
+        Private Sub DoLayout()
+            Dim iLabelWidth As Integer = CInt(m_lLabelWidth * m_sngScale)
+            m_oLabel.SetBounds(0, 0, iLabelWidth, Height)
+            m_oBox.SetBounds(iLabelWidth, Math.Max((Height - m_oBox.Height) \ 2, 0), CInt(m_lBoxWidth * m_sngScale), m_oBox.Height)
+        End Sub
+
+    End Class
+End Namespace
