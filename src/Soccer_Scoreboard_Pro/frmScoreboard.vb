@@ -45,6 +45,8 @@ Partial Class frmScoreboard
     ''' <summary>Set once closing is confirmed, so the question is asked only once.</summary>
     Dim m_bClosing As Boolean
     Dim m_bInFormClosing As Boolean
+    Dim m_bBuzzing As Boolean
+    ''' <summary>The player of the buzzer's current pass.</summary>
     Dim m_oBuzzer As Media.SoundPlayer
 
     Public Sub New()
@@ -54,7 +56,6 @@ Partial Class frmScoreboard
 
         ' The period clock holds up to 99:59.9, the largest time the control screen can set.
         hPeriodTime = New TimeHandler(New TimeSpan(0, 0, 99, 59, 900), False, 2)
-        hPeriodTime.DecimalsUnderMinute = 1
         hTimeOfDay = New TimeHandler(TimeSpan.FromDays(1), False, 2)
         hTimeOfDay.TimeMode = TimeHandler.TimeModeEnum.HoursMinutes
         hTimeOfDay.AllowUserEntry = False
@@ -107,7 +108,6 @@ Partial Class frmScoreboard
         tasTeamNames = New MD.Common.TextAutoSize(False, lblTeamNameHome, lblTeamNameVisitor)
         tasPeriod = New MD.Common.TextAutoSize(False, lblPeriod)
         tasBottomRow = New MD.Common.TextAutoSize(False, lblShotsHome, lblCornerKicksHome, lblSavesHome, lblShotsVisitor, lblCornerKicksVisitor, lblSavesVisitor)
-        RefreshFonts()
 
         ShowControlScreen()
 
@@ -122,7 +122,12 @@ Partial Class frmScoreboard
             m_oStretch.StretchProps(Nothing)
             m_oCover.Uncover()
             MyHighlight.SelectedElement(Nothing, False)
-            RefreshFonts()
+            If Not IsNothing(tasTitle) Then
+                tasTitle.RefreshFont()
+                tasTeamNames.RefreshFont()
+                tasPeriod.RefreshFont()
+                tasBottomRow.RefreshFont()
+            End If
         End If
 
     End Sub
@@ -438,20 +443,33 @@ Partial Class frmScoreboard
 #Region "Sounds"
 
     ''' <summary>
-    ''' Loops the buzzer sound until BuzzerStop. Key repeats while the key is held change nothing.
+    ''' Plays the buzzer sound over and over until BuzzerStop. Key repeats while the key is held
+    ''' change nothing.
     ''' </summary>
     Public Sub BuzzerStart()
-        If m_oBuzzer IsNot Nothing Then Exit Sub
-        If Not IO.File.Exists(SBOptions.Sound("Buzzer")) Then Exit Sub
-        m_oBuzzer = New Media.SoundPlayer(SBOptions.Sound("Buzzer"))
-        m_oBuzzer.PlayLooping()
+        If m_bBuzzing OrElse Not IO.File.Exists(SBOptions.Sound("Buzzer")) Then Exit Sub
+        m_bBuzzing = True
+        Dim oLoop As New Threading.Thread(AddressOf BuzzerLoop)
+        oLoop.IsBackground = True
+        oLoop.Start(SBOptions.Sound("Buzzer"))
+    End Sub
+
+    ''' <summary>
+    ''' Each pass plays the sound with a new player: Mono's SoundPlayer plays a loaded sound only
+    ''' once, so its PlayLooping falls silent after the first pass.
+    ''' </summary>
+    Private Sub BuzzerLoop(ByVal SoundFile As Object)
+        Do While m_bBuzzing
+            Using oPlayer As New Media.SoundPlayer(CStr(SoundFile))
+                m_oBuzzer = oPlayer
+                oPlayer.PlaySync()
+            End Using
+        Loop
     End Sub
 
     Public Sub BuzzerStop()
-        If m_oBuzzer Is Nothing Then Exit Sub
-        m_oBuzzer.Stop()
-        m_oBuzzer.Dispose()
-        m_oBuzzer = Nothing
+        m_bBuzzing = False
+        If m_oBuzzer IsNot Nothing Then m_oBuzzer.Stop()
     End Sub
 
     ''' <summary>
@@ -459,9 +477,8 @@ Partial Class frmScoreboard
     ''' </summary>
     Private Sub PlaySound(ByVal SoundFile As String)
         If IO.File.Exists(SoundFile) Then
-            Using oPlayer As New Media.SoundPlayer(SoundFile)
-                oPlayer.Play()
-            End Using
+            Dim oPlayer As New Media.SoundPlayer(SoundFile)
+            oPlayer.Play()
         End If
     End Sub
 
@@ -476,7 +493,6 @@ Partial Class frmScoreboard
         Dim oOptions As New frmOptions
         If oOptions.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
             ApplyOptions()
-            RefreshFonts()
             ShowControlScreen()
         End If
     End Sub
@@ -589,18 +605,6 @@ Partial Class frmScoreboard
             hPeriodTime.CountDirection = SBOptions.ClockDirection("PeriodDirection")
             hPeriodTime.CountUpToTime = SBOptions.Time("PeriodLength")
             PeriodClockReset()
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' Fits the scoreboard's texts to their labels.
-    ''' </summary>
-    Private Sub RefreshFonts()
-        If Not IsNothing(tasTitle) Then
-            tasTitle.RefreshFont()
-            tasTeamNames.RefreshFont()
-            tasPeriod.RefreshFont()
-            tasBottomRow.RefreshFont()
         End If
     End Sub
 

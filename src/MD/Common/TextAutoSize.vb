@@ -12,12 +12,21 @@ Namespace MD.Common
         Private m_oLabels As Label()
 
         ''' <summary>
-        ''' Groups the labels. With MultiLine the text may wrap to the label's width; without it
-        ''' the text must fit on one line.
+        ''' Groups the labels and fits their texts. With MultiLine the text may wrap to the label's
+        ''' width; without it the text must fit on one line. A new text in any of the labels is
+        ''' fitted again at once.
         ''' </summary>
         Public Sub New(ByVal MultiLine As Boolean, ByVal ParamArray Labels() As Label)
             m_MultiLine = MultiLine
             m_oLabels = Labels
+            For Each oLabel As Label In m_oLabels
+                AddHandler oLabel.TextChanged, AddressOf Label_TextChanged
+            Next
+            RefreshFont()
+        End Sub
+
+        Private Sub Label_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+            RefreshFont()
         End Sub
 
         ''' <summary>
