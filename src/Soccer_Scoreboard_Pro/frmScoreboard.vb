@@ -501,7 +501,7 @@ Partial Class frmScoreboard
     ''' Opens the help page shipped beside the program.
     ''' </summary>
     Public Sub ShowHelp()
-        Help.ShowHelp(Me, IO.Path.Combine(Application.StartupPath, "Data", "Help", "Help.html"))
+        Help.ShowHelp(Me, IO.Path.Combine(My.Application.Info.DirectoryPath, "Data", "Help", "Help.html"))
     End Sub
 
     ''' <summary>

@@ -72,7 +72,7 @@ Friend Module modScoreboard
         oStore.TextDefault("SaveWindowState") = CStr(CInt(CheckState.Checked))
 
         ' The sounds shipped beside the program
-        Dim sSounds As String = IO.Path.Combine(Application.StartupPath, "Data", "Sounds")
+        Dim sSounds As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Data", "Sounds")
         oStore.SoundDefault("Buzzer") = IO.Path.Combine(sSounds, "Buzzer.wav")
         oStore.SoundDefault("EndOfPeriod") = IO.Path.Combine(sSounds, "EndOfPeriod.wav")
         oStore.SoundDefault("EndOfTimeOut") = IO.Path.Combine(sSounds, "EndOfTimeOut.wav")
