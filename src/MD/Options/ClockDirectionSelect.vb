@@ -6,19 +6,16 @@ Namespace MD.Options
     ''' Chooses whether a clock counts up or down: a label and a drop-down list "Up"/"Down".
     ''' </summary>
     Public Class ClockDirectionSelect
-        Inherits UserControl
+        Inherits OptionSelect
 
         ''' <summary>The settings in the order of the list's items.</summary>
         Private Shared ReadOnly m_oSettings() As MD.Timing.TimeKeeper.CountDirectionEnum = _
             {MD.Timing.TimeKeeper.CountDirectionEnum.Up, MD.Timing.TimeKeeper.CountDirectionEnum.Down}
 
-        Private m_oLabel As New Label
         Private WithEvents m_oList As New ComboBox
 
         Private m_lLabelWidth As Long = 100
         Private m_lBoxWidth As Long = 70
-        ''' <summary>How far the form's automatic scaling has stretched the design widths.</summary>
-        Private m_sngScale As Single = 1
 
         ''' <summary>Raised when the setting changes, by the user or from code.</summary>
         Public Event ClockDirectionChanged(ByRef sender As ClockDirectionSelect, ByVal NewSetting As MD.Timing.TimeKeeper.CountDirectionEnum)
@@ -28,7 +25,6 @@ Namespace MD.Options
             m_oList.DropDownStyle = ComboBoxStyle.DropDownList
             m_oList.Items.AddRange(New Object() {"Up", "Down"})
             m_oList.SelectedIndex = 0
-            Controls.Add(m_oLabel)
             Controls.Add(m_oList)
             DoLayout()
         End Sub
@@ -75,31 +71,14 @@ Namespace MD.Options
             End Set
         End Property
 
-        ''' <summary>DoLayout alone places the children, from the scaled design widths.</summary>
-        Protected Overrides ReadOnly Property ScaleChildren() As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-
-        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
-            If (specified And BoundsSpecified.Width) <> 0 Then m_sngScale *= factor.Width
-            MyBase.ScaleControl(factor, specified)
-        End Sub
-
-        Protected Overrides Sub OnResize(ByVal e As EventArgs)
-            MyBase.OnResize(e)
-            DoLayout()
-        End Sub
-
         Private Sub m_oList_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles m_oList.SelectedIndexChanged
             RaiseEvent ClockDirectionChanged(Me, ClockDirectionSetting)
         End Sub
 
-        Private Sub DoLayout()
-            Dim iLabelWidth As Integer = CInt(m_lLabelWidth * m_sngScale)
+        Protected Overrides Sub DoLayout()
+            Dim iLabelWidth As Integer = CInt(m_lLabelWidth * m_oScale.Width)
             m_oLabel.SetBounds(0, 0, iLabelWidth, Height)
-            m_oList.SetBounds(iLabelWidth, Math.Max((Height - m_oList.Height) \ 2, 0), CInt(m_lBoxWidth * m_sngScale), m_oList.Height)
+            m_oList.SetBounds(iLabelWidth, Math.Max((Height - m_oList.Height) \ 2, 0), CInt(m_lBoxWidth * m_oScale.Width), m_oList.Height)
         End Sub
 
     End Class

@@ -7,9 +7,8 @@ Namespace MD.Options
     ''' opens a colour dialog.
     ''' </summary>
     Public Class ColorSelect
-        Inherits UserControl
+        Inherits OptionSelect
 
-        Private m_oLabel As New Label
         Private m_oSwatch As New Label
         Private WithEvents m_oChange As New Button
 
@@ -23,7 +22,6 @@ Namespace MD.Options
             m_oSwatch.BorderStyle = BorderStyle.FixedSingle
             m_oChange.Text = "Change"
             m_oChange.UseVisualStyleBackColor = True
-            Controls.Add(m_oLabel)
             Controls.Add(m_oSwatch)
             Controls.Add(m_oChange)
             DoLayout()
@@ -63,18 +61,6 @@ Namespace MD.Options
             End Set
         End Property
 
-        ''' <summary>DoLayout alone places the children, from the control's size and texts.</summary>
-        Protected Overrides ReadOnly Property ScaleChildren() As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-
-        Protected Overrides Sub OnResize(ByVal e As EventArgs)
-            MyBase.OnResize(e)
-            DoLayout()
-        End Sub
-
         Private Sub m_oChange_Click(ByVal sender As Object, ByVal e As EventArgs) Handles m_oChange.Click
             Using oDialog As New ColorDialog
                 oDialog.Color = m_oColor
@@ -86,7 +72,7 @@ Namespace MD.Options
         ''' The label takes one line at the top. Below it the swatch is a square as high as the
         ''' row, and the button follows, as wide as its text needs.
         ''' </summary>
-        Private Sub DoLayout()
+        Protected Overrides Sub DoLayout()
             Dim iLabelHeight As Integer = Font.Height + 2
             Dim iRowHeight As Integer = Math.Max(Height - iLabelHeight, 1)
             Dim iButtonWidth As Integer = TextRenderer.MeasureText(m_oChange.Text, m_oChange.Font).Width + 12

@@ -7,20 +7,17 @@ Namespace MD.Options
     ''' with a sample "8" in the chosen type right of them.
     ''' </summary>
     Public Class DigitTypeSelect
-        Inherits UserControl
+        Inherits OptionSelect
 
         ''' <summary>The members of LEDTypeEnum in the order of the list's items.</summary>
         Private Shared ReadOnly m_oSettings() As MD.LED.LEDTypeEnum = _
             DirectCast([Enum].GetValues(GetType(MD.LED.LEDTypeEnum)), MD.LED.LEDTypeEnum())
 
-        Private m_oLabel As New Label
         Private WithEvents m_oList As New ComboBox
         Private m_oSample As New MD.LED.LEDNumber
 
         Private m_lBoxWidth As Long = 100
         Private m_lDigitSize As Long = 40
-        ''' <summary>How far the form's automatic scaling has stretched the design sizes.</summary>
-        Private m_oScale As New SizeF(1, 1)
 
         ''' <summary>Raised when the setting changes, by the user or from code.</summary>
         Public Event DigitTypeChanged(ByRef sender As DigitTypeSelect, ByVal NewSetting As MD.LED.LEDTypeEnum)
@@ -36,7 +33,6 @@ Namespace MD.Options
             m_oSample.BackColor = Color.Black
             m_oSample.TabStop = False
             m_oList.SelectedIndex = 0
-            Controls.Add(m_oLabel)
             Controls.Add(m_oList)
             Controls.Add(m_oSample)
             DoLayout()
@@ -84,25 +80,6 @@ Namespace MD.Options
             End Set
         End Property
 
-        ''' <summary>DoLayout alone places the children, from the scaled design sizes.</summary>
-        Protected Overrides ReadOnly Property ScaleChildren() As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-
-        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
-            If (specified And BoundsSpecified.Size) = BoundsSpecified.Size Then
-                m_oScale = New SizeF(m_oScale.Width * factor.Width, m_oScale.Height * factor.Height)
-            End If
-            MyBase.ScaleControl(factor, specified)
-        End Sub
-
-        Protected Overrides Sub OnResize(ByVal e As EventArgs)
-            MyBase.OnResize(e)
-            DoLayout()
-        End Sub
-
         Private Sub m_oList_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles m_oList.SelectedIndexChanged
             m_oSample.DigitType = DigitTypeSetting
             RaiseEvent DigitTypeChanged(Me, DigitTypeSetting)
@@ -112,7 +89,7 @@ Namespace MD.Options
         ''' The label takes one line at the top with the list below it, both BoxWidth wide. The
         ''' sample is DigitSize high and about two thirds as wide, right of them.
         ''' </summary>
-        Private Sub DoLayout()
+        Protected Overrides Sub DoLayout()
             Dim iLabelHeight As Integer = Font.Height + 3
             Dim iBoxWidth As Integer = CInt(m_lBoxWidth * m_oScale.Width)
             Dim iDigitSize As Integer = CInt(m_lDigitSize * m_oScale.Height)

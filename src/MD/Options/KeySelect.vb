@@ -7,9 +7,8 @@ Namespace MD.Options
     ''' it wait for a key, and the next key pressed becomes KeyCode.
     ''' </summary>
     Public Class KeySelect
-        Inherits UserControl
+        Inherits OptionSelect
 
-        Private m_oLabel As New Label
         Private m_oBox As New Label
         Private m_oToolTip As New ToolTip
 
@@ -18,8 +17,6 @@ Namespace MD.Options
         Private m_lLabelWidth As Long = 100
         Private m_lBoxWidth As Long = 100
         Private m_oBackColorActive As Color = Color.Yellow
-        ''' <summary>How far the form's automatic scaling has stretched the design widths.</summary>
-        Private m_sngScale As Single = 1
         ''' <summary>True while the box waits for a key.</summary>
         Private m_bWaiting As Boolean
 
@@ -34,7 +31,6 @@ Namespace MD.Options
             m_oBox.ForeColor = SystemColors.WindowText
             m_oBox.Cursor = Cursors.Hand
             AddHandler m_oBox.Click, AddressOf Box_Click
-            Controls.Add(m_oLabel)
             Controls.Add(m_oBox)
             ShowKey()
             DoLayout()
@@ -130,23 +126,6 @@ Namespace MD.Options
             MyBase.OnLostFocus(e)
         End Sub
 
-        ''' <summary>DoLayout alone places the children, from the scaled design widths.</summary>
-        Protected Overrides ReadOnly Property ScaleChildren() As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-
-        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
-            If (specified And BoundsSpecified.Width) <> 0 Then m_sngScale *= factor.Width
-            MyBase.ScaleControl(factor, specified)
-        End Sub
-
-        Protected Overrides Sub OnResize(ByVal e As EventArgs)
-            MyBase.OnResize(e)
-            DoLayout()
-        End Sub
-
         Private Sub Box_Click(ByVal sender As Object, ByVal e As EventArgs)
             Focus()
             m_bWaiting = True
@@ -165,10 +144,10 @@ Namespace MD.Options
             m_oBox.Text = New KeysConverter().ConvertToString(m_lKeyCode)
         End Sub
 
-        Private Sub DoLayout()
-            Dim iLabelWidth As Integer = CInt(m_lLabelWidth * m_sngScale)
+        Protected Overrides Sub DoLayout()
+            Dim iLabelWidth As Integer = CInt(m_lLabelWidth * m_oScale.Width)
             m_oLabel.SetBounds(0, 0, iLabelWidth, Height)
-            m_oBox.SetBounds(iLabelWidth, 0, CInt(m_lBoxWidth * m_sngScale), Height)
+            m_oBox.SetBounds(iLabelWidth, 0, CInt(m_lBoxWidth * m_oScale.Width), Height)
         End Sub
 
     End Class

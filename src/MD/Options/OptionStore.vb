@@ -134,15 +134,6 @@ Namespace MD.Options
             End Set
         End Property
 
-        Public Property PictureDefault(ByVal Name As String) As String
-            Get
-                Return GetDefault(cPicture, Name)
-            End Get
-            Set(ByVal value As String)
-                m_oDefaults(cPicture & "\" & Name) = value
-            End Set
-        End Property
-
         Public Property SoundDefault(ByVal Name As String) As String
             Get
                 Return GetDefault(cSound, Name)

@@ -9,17 +9,14 @@ Namespace MD.Options
     ''' preview, buttons to choose a file or clear it.
     ''' </summary>
     Public Class PictureSelect
-        Inherits UserControl
+        Inherits OptionSelect
 
-        Private m_oLabel As New Label
         Private m_oPreview As New PictureBox
         Private WithEvents m_oChange As New Button
         Private WithEvents m_oClear As New Button
 
         Private m_sPicture As String = ""
         Private m_oPictureSize As New Size(100, 100)
-        ''' <summary>How far the form's automatic scaling has stretched the design sizes.</summary>
-        Private m_oScale As New SizeF(1, 1)
 
         ''' <summary>Raised when Picture changes through the Change or Clear button.</summary>
         Public Event PictureChanged(ByRef sender As PictureSelect, ByVal NewPicture As String)
@@ -31,7 +28,6 @@ Namespace MD.Options
             m_oClear.Text = "Clear"
             m_oChange.UseVisualStyleBackColor = True
             m_oClear.UseVisualStyleBackColor = True
-            Controls.Add(m_oLabel)
             Controls.Add(m_oPreview)
             Controls.Add(m_oChange)
             Controls.Add(m_oClear)
@@ -92,25 +88,6 @@ Namespace MD.Options
             End Set
         End Property
 
-        ''' <summary>DoLayout alone places the children, from the scaled design sizes.</summary>
-        Protected Overrides ReadOnly Property ScaleChildren() As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-
-        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
-            If (specified And BoundsSpecified.Size) = BoundsSpecified.Size Then
-                m_oScale = New SizeF(m_oScale.Width * factor.Width, m_oScale.Height * factor.Height)
-            End If
-            MyBase.ScaleControl(factor, specified)
-        End Sub
-
-        Protected Overrides Sub OnResize(ByVal e As EventArgs)
-            MyBase.OnResize(e)
-            DoLayout()
-        End Sub
-
         Private Sub m_oChange_Click(ByVal sender As Object, ByVal e As EventArgs) Handles m_oChange.Click
             Using oDialog As New OpenFileDialog
                 oDialog.Filter = "Pictures (*.bmp;*.jpg;*.jpeg;*.gif;*.png)|*.bmp;*.jpg;*.jpeg;*.gif;*.png|All files (*.*)|*.*"
@@ -151,7 +128,7 @@ Namespace MD.Options
         ''' The label takes one line at the top, the preview sits below it, and the buttons are
         ''' stacked right of the preview, as wide as the wider text needs.
         ''' </summary>
-        Private Sub DoLayout()
+        Protected Overrides Sub DoLayout()
             Dim iLabelHeight As Integer = Font.Height + 3
             Dim oPictureSize As New Size(CInt(m_oPictureSize.Width * m_oScale.Width), CInt(m_oPictureSize.Height * m_oScale.Height))
             Dim iButtonLeft As Integer = oPictureSize.Width + 4

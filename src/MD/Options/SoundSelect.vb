@@ -9,9 +9,8 @@ Namespace MD.Options
     ''' and buttons to choose a file, clear it or ask for the default.
     ''' </summary>
     Public Class SoundSelect
-        Inherits UserControl
+        Inherits OptionSelect
 
-        Private m_oLabel As New Label
         Private m_oFileName As New TextBox
         Private WithEvents m_oChange As New Button
         Private WithEvents m_oClear As New Button
@@ -19,8 +18,6 @@ Namespace MD.Options
 
         Private m_sSound As String = ""
         Private m_lFileNameWidth As Long = 100
-        ''' <summary>How far the form's automatic scaling has stretched the design widths.</summary>
-        Private m_sngScale As Single = 1
 
         ''' <summary>Raised when Sound changes, through the buttons or from code.</summary>
         Public Event SoundChanged(ByRef sender As SoundSelect, ByVal NewSound As String)
@@ -39,7 +36,6 @@ Namespace MD.Options
             m_oChange.UseVisualStyleBackColor = True
             m_oClear.UseVisualStyleBackColor = True
             m_oDefault.UseVisualStyleBackColor = True
-            Controls.Add(m_oLabel)
             Controls.Add(m_oFileName)
             Controls.Add(m_oChange)
             Controls.Add(m_oClear)
@@ -115,23 +111,6 @@ Namespace MD.Options
             End Set
         End Property
 
-        ''' <summary>DoLayout alone places the children, from the scaled design widths.</summary>
-        Protected Overrides ReadOnly Property ScaleChildren() As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-
-        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
-            If (specified And BoundsSpecified.Width) <> 0 Then m_sngScale *= factor.Width
-            MyBase.ScaleControl(factor, specified)
-        End Sub
-
-        Protected Overrides Sub OnResize(ByVal e As EventArgs)
-            MyBase.OnResize(e)
-            DoLayout()
-        End Sub
-
         Private Sub m_oChange_Click(ByVal sender As Object, ByVal e As EventArgs) Handles m_oChange.Click
             Using oDialog As New OpenFileDialog
                 oDialog.Filter = "Sounds (*.wav)|*.wav"
@@ -152,10 +131,10 @@ Namespace MD.Options
         ''' The label takes one line at the top. Below it come the file name box and the three
         ''' buttons, each as wide as its text needs.
         ''' </summary>
-        Private Sub DoLayout()
+        Protected Overrides Sub DoLayout()
             Dim iLabelHeight As Integer = Font.Height + 2
             Dim iRowHeight As Integer = Math.Max(Height - iLabelHeight, m_oFileName.Height)
-            Dim iLeft As Integer = CInt(m_lFileNameWidth * m_sngScale) + 4
+            Dim iLeft As Integer = CInt(m_lFileNameWidth * m_oScale.Width) + 4
             m_oLabel.SetBounds(0, 0, Width, iLabelHeight)
             m_oFileName.SetBounds(0, iLabelHeight + (iRowHeight - m_oFileName.Height) \ 2, iLeft - 4, m_oFileName.Height)
             For Each oButton As Button In New Button() {m_oChange, m_oClear, m_oDefault}

@@ -9,19 +9,15 @@ Namespace MD.Options
     ''' raised whenever the box's text changes.
     ''' </summary>
     Public Class TextSelect
-        Inherits UserControl
+        Inherits OptionSelect
 
-        Private m_oLabel As New Label
         Private WithEvents m_oBox As New TextBox
 
         Private m_lLabelWidth As Long = 100
         Private m_lBoxWidth As Long = 100
-        ''' <summary>How far the form's automatic scaling has stretched the design widths.</summary>
-        Private m_sngScale As Single = 1
 
         Public Sub New()
             m_oLabel.TextAlign = ContentAlignment.MiddleLeft
-            Controls.Add(m_oLabel)
             Controls.Add(m_oBox)
             DoLayout()
         End Sub
@@ -99,31 +95,14 @@ Namespace MD.Options
             End Set
         End Property
 
-        ''' <summary>DoLayout alone places the children, from the scaled design widths.</summary>
-        Protected Overrides ReadOnly Property ScaleChildren() As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-
-        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
-            If (specified And BoundsSpecified.Width) <> 0 Then m_sngScale *= factor.Width
-            MyBase.ScaleControl(factor, specified)
-        End Sub
-
-        Protected Overrides Sub OnResize(ByVal e As EventArgs)
-            MyBase.OnResize(e)
-            DoLayout()
-        End Sub
-
         Private Sub m_oBox_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles m_oBox.TextChanged
             OnTextChanged(EventArgs.Empty)
         End Sub
 
-        Private Sub DoLayout()
-            Dim iLabelWidth As Integer = CInt(m_lLabelWidth * m_sngScale)
+        Protected Overrides Sub DoLayout()
+            Dim iLabelWidth As Integer = CInt(m_lLabelWidth * m_oScale.Width)
             m_oLabel.SetBounds(0, 0, iLabelWidth, Height)
-            m_oBox.SetBounds(iLabelWidth, Math.Max((Height - m_oBox.Height) \ 2, 0), CInt(m_lBoxWidth * m_sngScale), m_oBox.Height)
+            m_oBox.SetBounds(iLabelWidth, Math.Max((Height - m_oBox.Height) \ 2, 0), CInt(m_lBoxWidth * m_oScale.Width), m_oBox.Height)
         End Sub
 
     End Class

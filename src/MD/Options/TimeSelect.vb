@@ -7,9 +7,8 @@ Namespace MD.Options
     ''' minutes and seconds, the seconds with SecondsDecimals decimals.
     ''' </summary>
     Public Class TimeSelect
-        Inherits UserControl
+        Inherits OptionSelect
 
-        Private m_oLabel As New Label
         Private WithEvents m_oHours As New NumericUpDown
         Private WithEvents m_oMinutes As New NumericUpDown
         Private WithEvents m_oSeconds As New NumericUpDown
@@ -19,8 +18,6 @@ Namespace MD.Options
         Private m_lBoxWidthMinutes As Long = 40
         Private m_lBoxWidthSeconds As Long = 40
         Private m_lMaxHours As Long = 0
-        ''' <summary>How far the form's automatic scaling has stretched the design widths.</summary>
-        Private m_sngScale As Single = 1
         ''' <summary>
         ''' The time last set or entered. It is kept apart from the boxes, so limits set after it
         ''' (the designer sets properties in any order) show it again instead of cutting it down.
@@ -46,7 +43,6 @@ Namespace MD.Options
             Next
             m_oHours.Maximum = 0
             m_oMinutes.Maximum = 99
-            Controls.Add(m_oLabel)
             DoLayout()
         End Sub
 
@@ -183,23 +179,6 @@ Namespace MD.Options
             End Set
         End Property
 
-        ''' <summary>DoLayout alone places the children, from the scaled design widths.</summary>
-        Protected Overrides ReadOnly Property ScaleChildren() As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-
-        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
-            If (specified And BoundsSpecified.Width) <> 0 Then m_sngScale *= factor.Width
-            MyBase.ScaleControl(factor, specified)
-        End Sub
-
-        Protected Overrides Sub OnResize(ByVal e As EventArgs)
-            MyBase.OnResize(e)
-            DoLayout()
-        End Sub
-
         Private Sub Box_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles m_oHours.ValueChanged, m_oMinutes.ValueChanged, m_oSeconds.ValueChanged
             If m_bSetting Then Return
             m_oTime = Time
@@ -240,17 +219,17 @@ Namespace MD.Options
         ''' The label fills the height; the boxes follow it left to right, centred vertically, the
         ''' hours box only where MaxHours &gt; 0.
         ''' </summary>
-        Private Sub DoLayout()
-            Dim iLeft As Integer = CInt(m_lLabelWidth * m_sngScale)
+        Protected Overrides Sub DoLayout()
+            Dim iLeft As Integer = CInt(m_lLabelWidth * m_oScale.Width)
             m_oLabel.SetBounds(0, 0, iLeft, Height)
             m_oHours.Visible = m_lMaxHours > 0
             If m_lMaxHours > 0 Then
-                m_oHours.SetBounds(iLeft, Math.Max((Height - m_oHours.Height) \ 2, 0), CInt(m_lBoxWidthHours * m_sngScale), m_oHours.Height)
-                iLeft += CInt(m_lBoxWidthHours * m_sngScale) + 4
+                m_oHours.SetBounds(iLeft, Math.Max((Height - m_oHours.Height) \ 2, 0), CInt(m_lBoxWidthHours * m_oScale.Width), m_oHours.Height)
+                iLeft += CInt(m_lBoxWidthHours * m_oScale.Width) + 4
             End If
-            m_oMinutes.SetBounds(iLeft, Math.Max((Height - m_oMinutes.Height) \ 2, 0), CInt(m_lBoxWidthMinutes * m_sngScale), m_oMinutes.Height)
-            iLeft += CInt(m_lBoxWidthMinutes * m_sngScale) + 4
-            m_oSeconds.SetBounds(iLeft, Math.Max((Height - m_oSeconds.Height) \ 2, 0), CInt(m_lBoxWidthSeconds * m_sngScale), m_oSeconds.Height)
+            m_oMinutes.SetBounds(iLeft, Math.Max((Height - m_oMinutes.Height) \ 2, 0), CInt(m_lBoxWidthMinutes * m_oScale.Width), m_oMinutes.Height)
+            iLeft += CInt(m_lBoxWidthMinutes * m_oScale.Width) + 4
+            m_oSeconds.SetBounds(iLeft, Math.Max((Height - m_oSeconds.Height) \ 2, 0), CInt(m_lBoxWidthSeconds * m_oScale.Width), m_oSeconds.Height)
         End Sub
 
     End Class
