@@ -93,8 +93,9 @@ Partial Class frmScoreboard
         Next
         UpdateClockDisplay()
 
+        ' A new period clock differs from the options' direction or length (or already stands at
+        ' 0:00 counting up), so this also sets it to the start of a period.
         ApplyOptions()
-        PeriodClockReset()
 
         ' As on the control screen, the designer layout is recorded before the saved window state
         ' can change the size.
