@@ -17,8 +17,6 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
 
         ''' <summary>Which part of the form is printed.</summary>
         Public Enum PrintOption As Integer
-            ''' <summary>The whole window, with its border and title bar.</summary>
-            FullWindow = 1
             ''' <summary>Only the inside of the window.</summary>
             ClientAreaOnly = 2
         End Enum
@@ -97,7 +95,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
         ''' the page margins allow without changing its proportions.
         ''' </summary>
         Public Sub Print(ByVal printForm As Form, ByVal printFormOption As PrintOption)
-            Using oPicture As Bitmap = TakePicture(printForm, printFormOption)
+            Using oPicture As Bitmap = TakePicture(printForm)
                 Using oDocument As New PrintDocument
                     If m_oPrinterSettings IsNot Nothing Then
                         oDocument.PrinterSettings = m_oPrinterSettings
@@ -119,20 +117,15 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
         End Sub
 
         ''' <summary>
-        ''' Copies the form from the screen, after letting it finish drawing (a dialog that has
+        ''' Copies the inside of the form from the screen, after letting it finish drawing (a dialog that has
         ''' just closed may still cover it). Control.DrawToBitmap is no use here: under Mono it
         ''' draws only the form's background, without its controls. A part of the form outside the
         ''' screen stays white, as the screen cannot be copied beyond its edges.
         ''' </summary>
-        Private Function TakePicture(ByVal TheForm As Form, ByVal PrintFormOption As PrintOption) As Bitmap
+        Private Function TakePicture(ByVal TheForm As Form) As Bitmap
             TheForm.Refresh()
             Application.DoEvents()
-            Dim oArea As Rectangle
-            If PrintFormOption = PrintOption.FullWindow Then
-                oArea = TheForm.Bounds
-            Else
-                oArea = TheForm.RectangleToScreen(TheForm.ClientRectangle)
-            End If
+            Dim oArea As Rectangle = TheForm.RectangleToScreen(TheForm.ClientRectangle)
             Dim oShown As Rectangle = Rectangle.Intersect(oArea, SystemInformation.VirtualScreen)
 
             Dim oPicture As New Bitmap(oArea.Width, oArea.Height)

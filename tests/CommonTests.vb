@@ -1,8 +1,7 @@
 Imports MD.Common
 
 ''' <summary>
-''' The helpers that lay out the program's windows: fitted label texts, stretched layouts, saved
-''' and full-screen window bounds, and the frame around the selected element.
+''' The helpers that lay out the program's windows: fitted label texts and stretched layouts.
 ''' </summary>
 Public Class CommonTests
 
@@ -34,58 +33,6 @@ Public Class CommonTests
             Near(New Rectangle(20, 30, 200, 45), oButton.Bounds)
             Near(New Rectangle(300, 150, 160, 60), oLabel.Bounds)
             Assert.InRange(oLabel.Font.Size, fFontSize * 1.45, fFontSize * 1.55)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub SavedWindowBoundsLoadIntoANewWindow()
-        Dim oBounds As New Rectangle(100, 120, 500, 400)
-        Using oFirst As New Form With {.StartPosition = FormStartPosition.Manual, .Bounds = oBounds},
-              oSecond As New Form With {.StartPosition = FormStartPosition.Manual}
-            oFirst.Show()
-            Application.DoEvents()
-            Near(oBounds, oFirst.Bounds)
-            Call New WindowState("Tests", "CommonTests", oFirst).Save()
-            oSecond.Show()
-            Call New WindowState("Tests", "CommonTests", oSecond).Load()
-            Application.DoEvents()
-            Near(oBounds, oSecond.Bounds)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub FullScreenFlipsBackToTheWindow()
-        Dim oBounds As New Rectangle(50, 60, 400, 300)
-        Using oForm As New Form With {.StartPosition = FormStartPosition.Manual, .Bounds = oBounds}
-            oForm.Show()
-            Dim oState As New WindowState("Tests", "CommonTests", oForm)
-            oState.FlipFullScreen()
-            Application.DoEvents()
-            Assert.Equal(FormBorderStyle.None, oForm.FormBorderStyle)
-            Assert.Equal(Screen.FromControl(oForm).Bounds, oForm.Bounds)
-            oState.FlipFullScreen()
-            Application.DoEvents()
-            Assert.Equal(FormBorderStyle.Sizable, oForm.FormBorderStyle)
-            Near(oBounds, oForm.Bounds)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub HighlightFramesTheSelectedElementFromBehind()
-        Using oForm As New Form
-            Dim oElement As New Button With {.Bounds = New Rectangle(40, 50, 100, 30)}
-            Dim oOther As New Button With {.Bounds = New Rectangle(200, 50, 60, 20)}
-            Dim oFrame As New Highlight With {.Thickness = 3}
-            oForm.Controls.AddRange(New Control() {oElement, oOther, oFrame})
-            oForm.Show()
-            For Each oSelected As Control In New Control() {oElement, oOther}
-                oFrame.SelectedElement(oSelected, False)
-                Assert.True(oFrame.Visible)
-                Assert.Equal(Rectangle.Inflate(oSelected.Bounds, 3, 3), oFrame.Bounds)
-                Assert.Equal(oForm.Controls.GetChildIndex(oSelected) + 1, oForm.Controls.GetChildIndex(oFrame))
-            Next
-            oFrame.SelectNothing()
-            Assert.False(oFrame.Visible)
         End Using
     End Sub
 

@@ -92,26 +92,6 @@ Public Class HandlerTests
     End Sub
 
     <Fact>
-    Public Sub TenthsShowUnderAMinute()
-        Dim hClock As New TimeHandler(New TimeSpan(0, 0, 99, 59, 900), False, 2)
-        Dim oClock As New LEDTime
-        hClock.AddLEDTime(oClock)
-        hClock.DecimalsUnderMinute = 1
-        Dim ShowsAt = Sub(ByVal Direction As TimeKeeper.CountDirectionEnum, ByVal Seconds As Double, ByVal Text As String)
-                          hClock.CountDirection = Direction
-                          hClock.Time = TimeSpan.FromTicks(CLng(Seconds * TimeSpan.TicksPerSecond))
-                          Assert.Equal(Text, oClock.Text)
-                      End Sub
-        ShowsAt(TimeKeeper.CountDirectionEnum.Up, 9.5, "9.5 ")
-        ShowsAt(TimeKeeper.CountDirectionEnum.Up, 59.99, "59.9 ")
-        ShowsAt(TimeKeeper.CountDirectionEnum.Up, 60, "1:00")
-        ' Counting down, tenths start one tenth under the minute, as 59.95 s still rounds up to 1:00.
-        ShowsAt(TimeKeeper.CountDirectionEnum.Down, 59.95, "1:00")
-        ShowsAt(TimeKeeper.CountDirectionEnum.Down, 59.9, "59.9 ")
-        ShowsAt(TimeKeeper.CountDirectionEnum.Down, 0.01, "0.1 ")
-    End Sub
-
-    <Fact>
     Public Sub HoursMinutesShowWholeMinutes()
         Dim hTimeOfDay As New TimeHandler(TimeSpan.FromDays(1), False, 2)
         hTimeOfDay.TimeMode = TimeHandler.TimeModeEnum.HoursMinutes

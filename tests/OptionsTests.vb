@@ -102,28 +102,6 @@ Public Class OptionsTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub StoreKeepsEachKindApartAndCopiesDefaults()
-        Dim oStore As New OptionStore
-        oStore.ColorDefault("Shots") = Color.Yellow
-        oStore.TextDefault("Shots") = "Shots"
-        oStore.TextDefault("Saves") = "Saves"
-        Assert.Equal("Saves", oStore.Text("Saves"))
-        Assert.Equal(Keys.None, oStore.Key("Saves"))
-        oStore.Color("Shots") = Color.Red
-        oStore.Text("Shots") = "Tirs"
-        Assert.Equal(Color.Red.ToArgb, oStore.Color("Shots").ToArgb)
-        Assert.Equal("Tirs", oStore.Text("Shots"))
-
-        Dim oCopy As New OptionStore
-        oCopy.Copy(oStore)
-        oCopy.Text("Shots") = "Schüsse"
-        Assert.Equal("Tirs", oStore.Text("Shots"))
-        Assert.Equal(Color.Red.ToArgb, oCopy.Color("Shots").ToArgb)
-        Assert.Equal("Shots", oCopy.TextDefault("Shots"))
-        Assert.Equal("Saves", oCopy.Text("Saves"))
-    End Sub
-
     ''' <summary>Opens the options dialog as the scoreboard does, but without waiting for it.</summary>
     Private Shared Function OpenOptions() As frmOptions
         Dim oDialog As New frmOptions

@@ -247,6 +247,7 @@ Public Class ScoreboardTests
                                                     .tsTeamNameVisitor.Text = "Rovers"
                                                     .dsDigitType.DigitTypeSetting = LEDTypeEnum.Font
                                                     .csScores.SelectedColor = Color.Red
+                                                    .csText.SelectedColor = Color.Yellow
                                                     .btnOk.PerformClick()
                                                 End With
                                                 Exit For
@@ -261,6 +262,9 @@ Public Class ScoreboardTests
                 Assert.Equal("Rovers", oForm.Controls("lblTeamNameVisitor").Text)
                 Assert.Equal(Color.Red.ToArgb, oForm.Controls("lednScoreHome").ForeColor.ToArgb)
                 Assert.Equal(LEDTypeEnum.Font, CType(oForm.Controls("ledtPeriodTime"), LEDTime).DigitType)
+                For Each oShape As Microsoft.VisualBasic.PowerPacks.Shape In CType(oForm.Controls("ShapeContainer1"), Microsoft.VisualBasic.PowerPacks.ShapeContainer).Shapes
+                    Assert.Equal(Color.Yellow.ToArgb, oShape.BorderColor.ToArgb)
+                Next
             Next
         Finally
             SBOptions.Copy(oSaved)

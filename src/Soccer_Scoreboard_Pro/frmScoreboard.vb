@@ -567,6 +567,9 @@ Partial Class frmScoreboard
                     End With
                 End If
             Next
+            For Each oShape As Microsoft.VisualBasic.PowerPacks.Shape In CType(oForm.Controls("ShapeContainer1"), Microsoft.VisualBasic.PowerPacks.ShapeContainer).Shapes
+                oShape.BorderColor = SBOptions.Color("Text")
+            Next
 
             oForm.Controls("ledtPeriodTime").ForeColor = SBOptions.Color("PeriodTime")
             oForm.Controls("lednPeriod").ForeColor = SBOptions.Color("Period")
@@ -599,6 +602,7 @@ Partial Class frmScoreboard
                 .Thickness = CLng(Val(SBOptions.Text("SelectedThicknes")))
             End With
         Next
+        frmController.tsPeriodTime.ForeColor = SBOptions.Color("Text")
 
         ' A new direction or period length starts the period clock afresh.
         If hPeriodTime.CountDirection <> SBOptions.ClockDirection("PeriodDirection") OrElse _

@@ -155,7 +155,7 @@ Namespace MD.LED
         ''' per digit; Separators(i) goes between group i and i + 1 (":" two dots, "." one low dot, any
         ''' other character a blank gap). Separator slots take a fixed width plus 2 * PaddingSeparator.
         ''' </summary>
-        Protected Sub PaintGroups(ByVal g As Graphics, ByVal Groups() As String, ByVal Separators() As Char, ByVal PaddingSeparator As Integer, ByVal SeparatorColor As Color)
+        Protected Sub PaintGroups(ByVal oGraphics As Graphics, ByVal Groups() As String, ByVal Separators() As Char, ByVal PaddingSeparator As Integer, ByVal SeparatorColor As Color)
             Dim iDigits As Integer = 0
             For Each sGroup As String In Groups
                 iDigits += sGroup.Length
@@ -163,49 +163,49 @@ Namespace MD.LED
             If iDigits = 0 Then Return
             Dim iSeps As Integer = Groups.Length - 1
 
-            Dim sScale As Single = LayoutScale()
-            Dim sPadH As Single = m_iPaddingHoriz * sScale
-            Dim sPadV As Single = m_iPaddingVertical * sScale
-            Dim sSpacing As Single = m_iSpacing * sScale
-            Dim sPadSep As Single = PaddingSeparator * sScale
+            Dim fScale As Single = LayoutScale()
+            Dim fPadH As Single = m_iPaddingHoriz * fScale
+            Dim fPadV As Single = m_iPaddingVertical * fScale
+            Dim fSpacing As Single = m_iSpacing * fScale
+            Dim fPadSep As Single = PaddingSeparator * fScale
             ' The spacing is only used between digits of one group; a separator slot replaces it.
-            Dim sFree As Single = ClientSize.Width - 2 * sPadH - (iDigits - 1 - iSeps) * sSpacing - iSeps * 2 * sPadSep
-            Dim sW As Single = sFree / (iDigits + iSeps * cSeparatorWidth)
-            Dim sH As Single = ClientSize.Height - 2 * sPadV
-            If sW <= 0 OrElse sH <= 0 Then Return
+            Dim fFree As Single = ClientSize.Width - 2 * fPadH - (iDigits - 1 - iSeps) * fSpacing - iSeps * 2 * fPadSep
+            Dim fWidth As Single = fFree / (iDigits + iSeps * cSeparatorWidth)
+            Dim fHeight As Single = ClientSize.Height - 2 * fPadV
+            If fWidth <= 0 OrElse fHeight <= 0 Then Return
 
-            g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-            Dim sThick As Single = SegmentThickness(sW, sH)
-            Dim sX As Single = sPadH
+            oGraphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+            Dim fThickness As Single = SegmentThickness(fWidth, fHeight)
+            Dim fX As Single = fPadH
             Using oBrush As New SolidBrush(ForeColor), oSepBrush As New SolidBrush(SeparatorColor)
-                For i As Integer = 0 To Groups.Length - 1
-                    For Each chDigit As Char In Groups(i)
-                        Dim oCell As New RectangleF(sX, sPadV, sW, sH)
+                For iGroup As Integer = 0 To Groups.Length - 1
+                    For Each chDigit As Char In Groups(iGroup)
+                        Dim oCell As New RectangleF(fX, fPadV, fWidth, fHeight)
                         If m_lDigitType = LEDTypeEnum.Font Then
-                            DrawFontDigit(g, oBrush, chDigit, oCell)
+                            DrawFontDigit(oGraphics, oBrush, chDigit, oCell)
                         Else
-                            DrawSegmentDigit(g, oBrush, chDigit, oCell, sThick)
+                            DrawSegmentDigit(oGraphics, oBrush, chDigit, oCell, fThickness)
                         End If
-                        sX += sW + sSpacing
+                        fX += fWidth + fSpacing
                     Next
-                    If i < iSeps Then
+                    If iGroup < iSeps Then
                         ' Undo the spacing added after the group's last digit; the separator slot replaces it.
-                        sX -= sSpacing
-                        Dim sSlot As Single = sW * cSeparatorWidth + 2 * sPadSep
-                        DrawSeparator(g, oSepBrush, Separators(i), New RectangleF(sX, sPadV, sSlot, sH), sThick)
-                        sX += sSlot
+                        fX -= fSpacing
+                        Dim fSlot As Single = fWidth * cSeparatorWidth + 2 * fPadSep
+                        DrawSeparator(oGraphics, oSepBrush, Separators(iGroup), New RectangleF(fX, fPadV, fSlot, fHeight), fThickness)
+                        fX += fSlot
                     End If
                 Next
             End Using
         End Sub
 
         ''' <summary>Segment thickness for a digit cell of the given size.</summary>
-        Private Shared Function SegmentThickness(ByVal w As Single, ByVal h As Single) As Single
-            Return Math.Min(w * 0.2!, h * 0.11!)
+        Private Shared Function SegmentThickness(ByVal Width As Single, ByVal Height As Single) As Single
+            Return Math.Min(Width * 0.2!, Height * 0.11!)
         End Function
 
         ''' <summary>Draws one character as seven segments: digits and "-" are lit, anything else is blank.</summary>
-        Private Shared Sub DrawSegmentDigit(ByVal g As Graphics, ByVal oBrush As Brush, ByVal chDigit As Char, ByVal r As RectangleF, ByVal t As Single)
+        Private Shared Sub DrawSegmentDigit(ByVal oGraphics As Graphics, ByVal oBrush As Brush, ByVal chDigit As Char, ByVal Cell As RectangleF, ByVal Thickness As Single)
             Dim sLit As String
             If chDigit >= "0"c AndAlso chDigit <= "9"c Then
                 sLit = m_sSegments(AscW(chDigit) - AscW("0"c))
@@ -215,36 +215,48 @@ Namespace MD.LED
                 Return
             End If
             ' Centre lines of the segments.
-            Dim xL As Single = r.Left + t / 2, xR As Single = r.Right - t / 2
-            Dim yT As Single = r.Top + t / 2, yM As Single = r.Top + r.Height / 2, yB As Single = r.Bottom - t / 2
+            Dim fLeft As Single = Cell.Left + Thickness / 2
+            Dim fRight As Single = Cell.Right - Thickness / 2
+            Dim fTop As Single = Cell.Top + Thickness / 2
+            Dim fMiddle As Single = Cell.Top + Cell.Height / 2
+            Dim fBottom As Single = Cell.Bottom - Thickness / 2
             For Each chSeg As Char In sLit
                 Select Case chSeg
-                    Case "a"c : g.FillPolygon(oBrush, Segment(xL, yT, xR, yT, t))
-                    Case "b"c : g.FillPolygon(oBrush, Segment(xR, yT, xR, yM, t))
-                    Case "c"c : g.FillPolygon(oBrush, Segment(xR, yM, xR, yB, t))
-                    Case "d"c : g.FillPolygon(oBrush, Segment(xL, yB, xR, yB, t))
-                    Case "e"c : g.FillPolygon(oBrush, Segment(xL, yM, xL, yB, t))
-                    Case "f"c : g.FillPolygon(oBrush, Segment(xL, yT, xL, yM, t))
-                    Case "g"c : g.FillPolygon(oBrush, Segment(xL, yM, xR, yM, t))
+                    Case "a"c
+                        oGraphics.FillPolygon(oBrush, Segment(fLeft, fTop, fRight, fTop, Thickness))
+                    Case "b"c
+                        oGraphics.FillPolygon(oBrush, Segment(fRight, fTop, fRight, fMiddle, Thickness))
+                    Case "c"c
+                        oGraphics.FillPolygon(oBrush, Segment(fRight, fMiddle, fRight, fBottom, Thickness))
+                    Case "d"c
+                        oGraphics.FillPolygon(oBrush, Segment(fLeft, fBottom, fRight, fBottom, Thickness))
+                    Case "e"c
+                        oGraphics.FillPolygon(oBrush, Segment(fLeft, fMiddle, fLeft, fBottom, Thickness))
+                    Case "f"c
+                        oGraphics.FillPolygon(oBrush, Segment(fLeft, fTop, fLeft, fMiddle, Thickness))
+                    Case "g"c
+                        oGraphics.FillPolygon(oBrush, Segment(fLeft, fMiddle, fRight, fMiddle, Thickness))
                 End Select
             Next
         End Sub
 
         ''' <summary>
-        ''' A segment as a hexagon of thickness t along the horizontal or vertical centre line from
-        ''' (x1, y1) to (x2, y2), with pointed ends and a small gap to its neighbours.
+        ''' A segment as a hexagon of the given thickness along the horizontal or vertical centre line
+        ''' from (X1, Y1) to (X2, Y2), with pointed ends and a small gap to its neighbours.
         ''' </summary>
-        Private Shared Function Segment(ByVal x1 As Single, ByVal y1 As Single, ByVal x2 As Single, ByVal y2 As Single, ByVal t As Single) As PointF()
-            Dim h As Single = t / 2
-            Dim gap As Single = Math.Max(1.0!, t * 0.12!)
-            If y1 = y2 Then
-                x1 += gap : x2 -= gap
-                Return New PointF() {New PointF(x1, y1), New PointF(x1 + h, y1 - h), New PointF(x2 - h, y1 - h), _
-                                     New PointF(x2, y1), New PointF(x2 - h, y1 + h), New PointF(x1 + h, y1 + h)}
+        Private Shared Function Segment(ByVal X1 As Single, ByVal Y1 As Single, ByVal X2 As Single, ByVal Y2 As Single, ByVal Thickness As Single) As PointF()
+            Dim fHalf As Single = Thickness / 2
+            Dim fGap As Single = Math.Max(1.0!, Thickness * 0.12!)
+            If Y1 = Y2 Then
+                X1 += fGap
+                X2 -= fGap
+                Return New PointF() {New PointF(X1, Y1), New PointF(X1 + fHalf, Y1 - fHalf), New PointF(X2 - fHalf, Y1 - fHalf), _
+                                     New PointF(X2, Y1), New PointF(X2 - fHalf, Y1 + fHalf), New PointF(X1 + fHalf, Y1 + fHalf)}
             Else
-                y1 += gap : y2 -= gap
-                Return New PointF() {New PointF(x1, y1), New PointF(x1 + h, y1 + h), New PointF(x1 + h, y2 - h), _
-                                     New PointF(x1, y2), New PointF(x1 - h, y2 - h), New PointF(x1 - h, y1 + h)}
+                Y1 += fGap
+                Y2 -= fGap
+                Return New PointF() {New PointF(X1, Y1), New PointF(X1 + fHalf, Y1 + fHalf), New PointF(X1 + fHalf, Y2 - fHalf), _
+                                     New PointF(X1, Y2), New PointF(X1 - fHalf, Y2 - fHalf), New PointF(X1 - fHalf, Y1 + fHalf)}
             End If
         End Function
 
@@ -252,7 +264,7 @@ Namespace MD.LED
         ''' Draws one character with FontDigitFont's family, stretched so that an "8" would fill the
         ''' cell exactly; digits and "-" are drawn, anything else is blank.
         ''' </summary>
-        Private Sub DrawFontDigit(ByVal g As Graphics, ByVal oBrush As Brush, ByVal chDigit As Char, ByVal r As RectangleF)
+        Private Sub DrawFontDigit(ByVal oGraphics As Graphics, ByVal oBrush As Brush, ByVal chDigit As Char, ByVal Cell As RectangleF)
             If Not ((chDigit >= "0"c AndAlso chDigit <= "9"c) OrElse chDigit = "-"c) Then Return
             Dim oFont As Font = If(m_oDigitFont, Font)
             Using oRef As New Drawing2D.GraphicsPath(), oPath As New Drawing2D.GraphicsPath(), oMatrix As New Drawing2D.Matrix()
@@ -262,24 +274,24 @@ Namespace MD.LED
                 If oBounds.Width <= 0 OrElse oBounds.Height <= 0 Then Return
                 ' Centre the character horizontally on the "8" so narrow ones ("1", "-") stay centred.
                 Dim oOwn As RectangleF = oPath.GetBounds()
-                oMatrix.Translate(r.X, r.Y)
-                oMatrix.Scale(r.Width / oBounds.Width, r.Height / oBounds.Height)
+                oMatrix.Translate(Cell.X, Cell.Y)
+                oMatrix.Scale(Cell.Width / oBounds.Width, Cell.Height / oBounds.Height)
                 oMatrix.Translate((oBounds.Width - oOwn.Width) / 2 - oOwn.X, -oBounds.Y)
                 oPath.Transform(oMatrix)
-                g.FillPath(oBrush, oPath)
+                oGraphics.FillPath(oBrush, oPath)
             End Using
         End Sub
 
         ''' <summary>Draws ":" as two dots and "." as one dot level with the bottom segment, centred in the slot.</summary>
-        Private Shared Sub DrawSeparator(ByVal g As Graphics, ByVal oBrush As Brush, ByVal chSep As Char, ByVal r As RectangleF, ByVal t As Single)
-            Dim d As Single = Math.Min(r.Width, t * 1.2!)
-            Dim x As Single = r.Left + (r.Width - d) / 2
+        Private Shared Sub DrawSeparator(ByVal oGraphics As Graphics, ByVal oBrush As Brush, ByVal chSep As Char, ByVal Slot As RectangleF, ByVal Thickness As Single)
+            Dim fDiameter As Single = Math.Min(Slot.Width, Thickness * 1.2!)
+            Dim fX As Single = Slot.Left + (Slot.Width - fDiameter) / 2
             Select Case chSep
                 Case ":"c
-                    g.FillEllipse(oBrush, x, r.Top + r.Height * 0.3! - d / 2, d, d)
-                    g.FillEllipse(oBrush, x, r.Top + r.Height * 0.7! - d / 2, d, d)
+                    oGraphics.FillEllipse(oBrush, fX, Slot.Top + Slot.Height * 0.3! - fDiameter / 2, fDiameter, fDiameter)
+                    oGraphics.FillEllipse(oBrush, fX, Slot.Top + Slot.Height * 0.7! - fDiameter / 2, fDiameter, fDiameter)
                 Case "."c
-                    g.FillEllipse(oBrush, x, r.Bottom - d, d, d)
+                    oGraphics.FillEllipse(oBrush, fX, Slot.Bottom - fDiameter, fDiameter, fDiameter)
             End Select
         End Sub
 
