@@ -555,13 +555,8 @@ Partial Class frmScoreboard
             For Each oControl As Control In oForm.Controls
                 If TypeOf oControl Is Label AndAlso oControl.Name <> "lblTimeout" Then
                     oControl.ForeColor = SBOptions.Color("Text")
-                ElseIf TypeOf oControl Is LEDNumber Then
-                    With CType(oControl, LEDNumber)
-                        .BackColor = SBOptions.Color("NumberBackground")
-                        .DigitType = SBOptions.DigitType("DigitType")
-                    End With
-                ElseIf TypeOf oControl Is LEDTime Then
-                    With CType(oControl, LEDTime)
+                ElseIf TypeOf oControl Is LEDDisplay Then
+                    With CType(oControl, LEDDisplay)
                         .BackColor = SBOptions.Color("NumberBackground")
                         .DigitType = SBOptions.DigitType("DigitType")
                     End With
@@ -612,19 +607,6 @@ Partial Class frmScoreboard
             PeriodClockReset()
         End If
     End Sub
-
-    ''' <summary>
-    ''' Loads a picture without keeping its file open. No file, or one that is not a picture,
-    ''' gives no picture.
-    ''' </summary>
-    Private Function LoadPicture(ByVal PictureFile As String) As Image
-        If Not IO.File.Exists(PictureFile) Then Return Nothing
-        Try
-            Return Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(PictureFile)))
-        Catch ex As ArgumentException
-            Return Nothing
-        End Try
-    End Function
 
 #End Region
 

@@ -3,7 +3,7 @@ Option Explicit On
 
 Namespace MD.Common
     ''' <summary>
-    ''' Helpers shared by the forms.
+    ''' Helpers shared by the forms and the option editors.
     ''' </summary>
     Public Module CommonFunctions
 
@@ -33,6 +33,24 @@ Namespace MD.Common
                 oShape.BorderWidth = CInt(Math.Round(oShape.BorderWidth * Math.Min(Factor.Width, Factor.Height)))
             Next
         End Sub
+
+        ''' <summary>
+        ''' Loads a picture without keeping its file open. No file, or one that is not a picture,
+        ''' gives no picture.
+        ''' </summary>
+        Public Function LoadPicture(ByVal PictureFile As String) As Image
+            If Not IO.File.Exists(PictureFile) Then Return Nothing
+            Try
+                Using oFile As New IO.FileStream(PictureFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
+                    Dim oCopy As New IO.MemoryStream
+                    oFile.CopyTo(oCopy)
+                    oCopy.Position = 0
+                    Return Image.FromStream(oCopy)
+                End Using
+            Catch ex As ArgumentException
+                Return Nothing
+            End Try
+        End Function
 
     End Module
 End Namespace

@@ -14,13 +14,11 @@ Namespace MD.Options
 
         Private WithEvents m_oList As New ComboBox
 
-        Private m_lLabelWidth As Long = 100
-        Private m_lBoxWidth As Long = 70
-
         ''' <summary>Raised when the setting changes, by the user or from code.</summary>
         Public Event ClockDirectionChanged(ByRef sender As ClockDirectionSelect, ByVal NewSetting As MD.Timing.TimeKeeper.CountDirectionEnum)
 
         Public Sub New()
+            m_lBoxWidth = 70
             m_oLabel.TextAlign = ContentAlignment.MiddleLeft
             m_oList.DropDownStyle = ComboBoxStyle.DropDownList
             m_oList.Items.AddRange(New Object() {"Up", "Down"})
@@ -46,28 +44,6 @@ Namespace MD.Options
             End Get
             Set(ByVal value As String)
                 m_oLabel.Text = value
-            End Set
-        End Property
-
-        ''' <summary>The width of the label; the list starts right after it.</summary>
-        Public Property LabelWidth() As Long
-            Get
-                Return m_lLabelWidth
-            End Get
-            Set(ByVal value As Long)
-                m_lLabelWidth = value
-                DoLayout()
-            End Set
-        End Property
-
-        ''' <summary>The width of the list.</summary>
-        Public Property BoxWidth() As Long
-            Get
-                Return m_lBoxWidth
-            End Get
-            Set(ByVal value As Long)
-                m_lBoxWidth = value
-                DoLayout()
             End Set
         End Property
 

@@ -16,7 +16,6 @@ Namespace MD.Options
         Private WithEvents m_oList As New ComboBox
         Private m_oSample As New MD.LED.LEDNumber
 
-        Private m_lBoxWidth As Long = 100
         Private m_lDigitSize As Long = 40
 
         ''' <summary>Raised when the setting changes, by the user or from code.</summary>
@@ -55,17 +54,6 @@ Namespace MD.Options
             End Get
             Set(ByVal value As String)
                 m_oLabel.Text = value
-            End Set
-        End Property
-
-        ''' <summary>The width of the label and the list; the sample starts right after them.</summary>
-        Public Property BoxWidth() As Long
-            Get
-                Return m_lBoxWidth
-            End Get
-            Set(ByVal value As Long)
-                m_lBoxWidth = value
-                DoLayout()
             End Set
         End Property
 

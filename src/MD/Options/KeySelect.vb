@@ -14,8 +14,6 @@ Namespace MD.Options
 
         Private m_lKeyCode As Keys = Keys.None
         Private m_sKeyName As String = ""
-        Private m_lLabelWidth As Long = 100
-        Private m_lBoxWidth As Long = 100
         Private m_oBackColorActive As Color = Color.Yellow
         ''' <summary>True while the box waits for a key.</summary>
         Private m_bWaiting As Boolean
@@ -67,28 +65,6 @@ Namespace MD.Options
             Set(ByVal value As String)
                 m_sKeyName = If(value, "")
                 m_oToolTip.SetToolTip(m_oBox, "Click, then press the key for " & m_sKeyName)
-            End Set
-        End Property
-
-        ''' <summary>The width of the label; the box starts right after it.</summary>
-        Public Property LabelWidth() As Long
-            Get
-                Return m_lLabelWidth
-            End Get
-            Set(ByVal value As Long)
-                m_lLabelWidth = value
-                DoLayout()
-            End Set
-        End Property
-
-        ''' <summary>The width of the box showing the key.</summary>
-        Public Property BoxWidth() As Long
-            Get
-                Return m_lBoxWidth
-            End Get
-            Set(ByVal value As Long)
-                m_lBoxWidth = value
-                DoLayout()
             End Set
         End Property
 

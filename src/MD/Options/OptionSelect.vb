@@ -15,10 +15,36 @@ Namespace MD.Options
         Protected m_oLabel As New Label
         ''' <summary>How far the form's automatic scaling has stretched the design sizes.</summary>
         Protected m_oScale As New SizeF(1, 1)
+        ''' <summary>Design width of the label, for the editors that place their boxes right of it.</summary>
+        Protected m_lLabelWidth As Long = 100
+        ''' <summary>Design width of the editor's box or list, for the editors that have one.</summary>
+        Protected m_lBoxWidth As Long = 100
 
         Protected Sub New()
             Controls.Add(m_oLabel)
         End Sub
+
+        ''' <summary>The width of the label; the box starts right after it.</summary>
+        Public Property LabelWidth() As Long
+            Get
+                Return m_lLabelWidth
+            End Get
+            Set(ByVal value As Long)
+                m_lLabelWidth = value
+                DoLayout()
+            End Set
+        End Property
+
+        ''' <summary>The width of the box or list.</summary>
+        Public Property BoxWidth() As Long
+            Get
+                Return m_lBoxWidth
+            End Get
+            Set(ByVal value As Long)
+                m_lBoxWidth = value
+                DoLayout()
+            End Set
+        End Property
 
         ''' <summary>Places the children from the control's size and the scaled design sizes.</summary>
         Protected MustOverride Sub DoLayout()

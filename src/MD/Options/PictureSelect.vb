@@ -1,8 +1,6 @@
 Option Strict On
 Option Explicit On
 
-Imports System.IO
-
 Namespace MD.Options
     ''' <summary>
     ''' Edits the path of a picture file: a label on top, a preview below it and, right of the
@@ -105,23 +103,13 @@ Namespace MD.Options
         End Sub
 
         ''' <summary>
-        ''' Shows a copy of the picture, so the file is not held open. A missing or unreadable file
-        ''' shows an empty preview.
+        ''' Shows the picture, without holding its file open. A missing or unreadable file shows an
+        ''' empty preview.
         ''' </summary>
         Private Sub ShowPicture()
             Dim oOld As Image = m_oPreview.Image
-            m_oPreview.Image = Nothing
+            m_oPreview.Image = MD.Common.CommonFunctions.LoadPicture(m_sPicture)
             If oOld IsNot Nothing Then oOld.Dispose()
-            If Not File.Exists(m_sPicture) Then Return
-            Try
-                Using oStream As New FileStream(m_sPicture, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-                    Using oImage As Image = Image.FromStream(oStream)
-                        m_oPreview.Image = New Bitmap(oImage)
-                    End Using
-                End Using
-            Catch ex As ArgumentException
-                ' Not a picture: leave the preview empty.
-            End Try
         End Sub
 
         ''' <summary>

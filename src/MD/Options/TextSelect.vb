@@ -13,9 +13,6 @@ Namespace MD.Options
 
         Private WithEvents m_oBox As New TextBox
 
-        Private m_lLabelWidth As Long = 100
-        Private m_lBoxWidth As Long = 100
-
         Public Sub New()
             m_oLabel.TextAlign = ContentAlignment.MiddleLeft
             Controls.Add(m_oBox)
@@ -40,28 +37,6 @@ Namespace MD.Options
             End Get
             Set(ByVal value As String)
                 m_oLabel.Text = value
-            End Set
-        End Property
-
-        ''' <summary>The width of the label; the box starts right after it.</summary>
-        Public Property LabelWidth() As Long
-            Get
-                Return m_lLabelWidth
-            End Get
-            Set(ByVal value As Long)
-                m_lLabelWidth = value
-                DoLayout()
-            End Set
-        End Property
-
-        ''' <summary>The width of the text box.</summary>
-        Public Property BoxWidth() As Long
-            Get
-                Return m_lBoxWidth
-            End Get
-            Set(ByVal value As Long)
-                m_lBoxWidth = value
-                DoLayout()
             End Set
         End Property
 

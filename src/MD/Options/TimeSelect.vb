@@ -13,7 +13,6 @@ Namespace MD.Options
         Private WithEvents m_oMinutes As New NumericUpDown
         Private WithEvents m_oSeconds As New NumericUpDown
 
-        Private m_lLabelWidth As Long = 100
         Private m_lBoxWidthHours As Long = 40
         Private m_lBoxWidthMinutes As Long = 40
         Private m_lBoxWidthSeconds As Long = 40
@@ -87,17 +86,6 @@ Namespace MD.Options
                 m_oHours.Font = value
                 m_oMinutes.Font = value
                 m_oSeconds.Font = value
-                DoLayout()
-            End Set
-        End Property
-
-        ''' <summary>The width of the label; the boxes start right after it.</summary>
-        Public Property LabelWidth() As Long
-            Get
-                Return m_lLabelWidth
-            End Get
-            Set(ByVal value As Long)
-                m_lLabelWidth = value
                 DoLayout()
             End Set
         End Property
