@@ -40,6 +40,11 @@ Public Class HandlerTests
         Assert.Equal("8", oCk.Text)
         TypeOn(oCk, Keys.Up, Keys.Up)
         Assert.Equal("9", oCk.Text)
+        Dim hFromOne As New NumberHandler(1, 9, False, True, True)
+        hFromOne.AddLEDNumber(oCk)
+        Assert.Equal("1", oCk.Text)
+        TypeOn(oCk, Keys.Up)
+        Assert.Equal("2", hFromOne.Value)
     End Sub
 
     <Fact>
@@ -156,7 +161,9 @@ Public Class HandlerTests
         hSeconds.Time = TimeSpan.FromSeconds(125)
         Assert.Equal("125", oNumber.Text)
         Assert.Equal("12 5", oTime.Text)
+        hSeconds.Running = True
         TypeOn(oTime, Keys.D9, Keys.D0, Keys.Enter)
+        Assert.False(hSeconds.Running)
         Assert.Equal("90", oNumber.Text)
         Assert.Equal("9 0", oTime.Text)
         TypeOn(oNumber, Keys.Add, Keys.D1, Keys.D5, Keys.Enter, Keys.Up)

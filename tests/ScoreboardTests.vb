@@ -72,7 +72,9 @@ Public Class ScoreboardTests
     Public Sub SetCopiesTheTimeSelectorToTheClock()
         Dim oBoard = NewScoreboard()
         Controller.tsPeriodTime.Time = New TimeSpan(0, 0, 12, 34, 0)
+        Controller.btnPeriodStartStop.PerformClick()
         Controller.btnPeriodSet.PerformClick()
+        Assert.False(oBoard.hPeriodTime.Running)
         Assert.Equal("12:34", oBoard.ledtPeriodTime.Text)
         Assert.Equal("12:34", Controller.ledtPeriodTime.Text)
     End Sub

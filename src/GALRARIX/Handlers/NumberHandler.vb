@@ -85,6 +85,7 @@ Namespace GALRARIX.Handlers
             m_CanClear = CanClear
             m_UpDownKeysIncrementDecrement = UpDownKeysIncrementDecrement
             m_MultiDigitCalc = MultiDigitCalc
+            If IsValueValid(m_sCurVal) = False Then m_sCurVal = CStr(m_lMin)
         End Sub
 
 #End Region

@@ -274,6 +274,7 @@ Friend Class SecondsHandler
     If NewTime <> AdjustTime(NewTime) Then Exit Sub
     RaiseEvent TimeChanging(m_oTimeKeeper.ClockTime, NewTime, ChangingReason, Cancel)
     If Cancel Then Exit Sub
+    m_oTimeKeeper.Running = False
     m_oTimeKeeper.ClockTime = NewTime
     m_TimeEmpty = False
     UpdateValue(NewTime)

@@ -216,6 +216,7 @@ Friend Class TimeHandler
         RaiseEvent TimeChanging(m_oTimeKeeper.ClockTime, NewTime, ChangingReason, Cancel)
         If Cancel Then Return
         RaiseEvent RunningChanging(False)
+        m_oTimeKeeper.Running = False
         m_oTimeKeeper.ClockTime = NewTime
         ' This must be cleared before UpdateValue, or the new time would still render blank.
         m_TimeEmpty = False
