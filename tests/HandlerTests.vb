@@ -41,10 +41,11 @@ Public Class HandlerTests
         TypeOn(oCk, Keys.Up, Keys.Up)
         Assert.Equal("9", oCk.Text)
         Dim hFromOne As New NumberHandler(1, 9, False, True, True)
-        hFromOne.AddLEDNumber(oCk)
-        Assert.Equal("1", oCk.Text)
-        TypeOn(oCk, Keys.Up)
-        Assert.Equal("2", hFromOne.Value)
+        Dim oFromOne As New LEDNumber
+        hFromOne.AddLEDNumber(oFromOne)
+        Assert.Equal("1", oFromOne.Text)
+        TypeOn(oFromOne, Keys.Up)
+        Assert.Equal("2", oFromOne.Text)
     End Sub
 
     <Fact>
