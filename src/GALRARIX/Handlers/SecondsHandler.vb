@@ -308,10 +308,10 @@ Friend Class SecondsHandler
       On Error Resume Next
       ' Counting down rounds up to the whole second, so 4.2 s shows "5" and exactly 5.0 s still
       ' shows "5". If the addition overflows, it is skipped and the value is truncated instead.
-      TotalTicks = TotalTicks + 10000000 - 1
+      TotalTicks = TotalTicks + TimeSpan.TicksPerSecond - 1
       On Error GoTo 0
     End If
-    Return (CStr(TotalTicks \ 10000000))
+    Return CStr(TotalTicks \ TimeSpan.TicksPerSecond)
   End Function
 
   Private Function TimeToLEDTimeText(ByVal TheTime As TimeSpan) As String
@@ -323,13 +323,13 @@ Friend Class SecondsHandler
     Dim DecimalsPadded As String
 
     If m_TimeEmpty Then Return "" Else Direction = m_oTimeKeeper.Direction
-    ' DecimalsUnderTime is held to 0..7, so this runs from 1 to 10^7 and 10000000 \
+    ' DecimalsUnderTime is held to 0..7, so this runs from 1 to 10^7 and TicksPerSecond \
     ' DecimalPrecision is never zero. With 2 decimals the unit is 100000 ticks, or 0.01 s.
     DecimalPrecision = CLng(10 ^ m_lDecimalsUnderTime)
-    If TTLEDTTShowDecimals(Direction, TheTime, DecimalPrecision) Then
+    If ShowDecimals(Direction, TheTime, DecimalPrecision) Then
       ' With 2 decimals, 3.451 s counting up gives 345, shown as "3.45". Counting down it gives
       ' 346, shown as "3.46".
-      DesiredTime = TTLEDTTRoundTime(TheTime, 10000000 \ DecimalPrecision, Direction)
+      DesiredTime = RoundTime(TheTime, TimeSpan.TicksPerSecond \ DecimalPrecision, Direction)
       ToReturn = ToReturn & CStr(DesiredTime \ DecimalPrecision)
       ToReturn = ToReturn & "."
       DecimalsTime = DesiredTime Mod DecimalPrecision
@@ -337,7 +337,7 @@ Friend Class SecondsHandler
       DecimalsPadded = DecimalsPadded.PadLeft(CInt(m_lDecimalsUnderTime), "0"c)
       ToReturn = ToReturn & DecimalsPadded.PadRight(CInt(m_lDigitsRight))
     Else
-      DesiredTime = TTLEDTTRoundTime(TheTime, 10000000, Direction)
+      DesiredTime = RoundTime(TheTime, TimeSpan.TicksPerSecond, Direction)
       Dim DesiredTimeString As String = CStr(DesiredTime)
       ' The last m_lDigitsRight digits are split off after a space. With DigitsRight 1, 125 s
       ' shows "12 5".
@@ -351,19 +351,19 @@ Friend Class SecondsHandler
     Return ToReturn
   End Function
 
-  Private Function TTLEDTTShowDecimals(ByVal Direction As TimeKeeper.CountDirectionEnum, ByVal DisplayTime As TimeSpan, ByVal DecimalPrecision As Long) As Boolean
+  Private Function ShowDecimals(ByVal Direction As TimeKeeper.CountDirectionEnum, ByVal DisplayTime As TimeSpan, ByVal DecimalPrecision As Long) As Boolean
     If m_lDecimalsUnderTime < 1 Then Return False
     If Direction = TimeKeeper.CountDirectionEnum.Down Then
       ' Counting down, decimals start one display unit below the threshold. With a 10 s threshold
       ' and 1 decimal, 9.95 s rounds up to "10", not "10.0"; decimals begin at 9.9 s.
-      Return (DisplayTime.Ticks <= m_oBelowTimeShowDecimals.Ticks - (10000000 \ DecimalPrecision))
+      Return (DisplayTime.Ticks <= m_oBelowTimeShowDecimals.Ticks - (TimeSpan.TicksPerSecond \ DecimalPrecision))
     Else
       ' Counting up truncates, so a plain strict comparison is enough here.
       Return (DisplayTime < m_oBelowTimeShowDecimals)
     End If
   End Function
 
-  Private Function TTLEDTTRoundTime(ByVal DisplayTime As TimeSpan, ByVal TickDivisor As Long, ByVal Direction As TimeKeeper.CountDirectionEnum) As Long
+  Private Function RoundTime(ByVal DisplayTime As TimeSpan, ByVal TickDivisor As Long, ByVal Direction As TimeKeeper.CountDirectionEnum) As Long
     Dim TotalTicks As Long
 
     TotalTicks = DisplayTime.Ticks
@@ -382,17 +382,17 @@ Friend Class SecondsHandler
     If Not m_AllowUserInput Then Exit Sub
     Select Case e.KeyCode
       Case Keys.Up
-        If Me.m_UpDownKeysIncrementDecrement Then DoTimeCalculation(New TimeSpan(0, 0, 1))
+        If m_UpDownKeysIncrementDecrement Then DoTimeCalculation(New TimeSpan(0, 0, 1))
       Case Keys.Down
-        If Me.m_UpDownKeysIncrementDecrement Then DoTimeCalculation(New TimeSpan(0, 0, -1))
+        If m_UpDownKeysIncrementDecrement Then DoTimeCalculation(New TimeSpan(0, 0, -1))
       Case Keys.NumPad0 To Keys.NumPad9
-        ' Keys.NumPad0..NumPad9 are 96..105, so subtracting 96 gives the digit. D0..D9 are 48..57.
-        m_sTyped = m_sTyped & CStr(e.KeyCode - 96)
+        ' The NumPad key codes run in order, so subtracting NumPad0 gives the digit; so do D0..D9.
+        m_sTyped = m_sTyped & CStr(e.KeyCode - Keys.NumPad0)
         ' Without multi-digit entry, each digit applies at once in add or subtract mode. "+" then
         ' "5" adds 5 s immediately.
         If (Not m_MultiDigitCalc) And Not (m_Mode = ModeEnum.Unknown) Then DoCalculation()
       Case Keys.D0 To Keys.D9
-        m_sTyped = m_sTyped & CStr(e.KeyCode - 48)
+        m_sTyped = m_sTyped & CStr(e.KeyCode - Keys.D0)
         If (Not m_MultiDigitCalc) And Not (m_Mode = ModeEnum.Unknown) Then DoCalculation()
       Case Keys.OemPeriod, Keys.OemSemicolon
         m_sTyped = m_sTyped & "."
@@ -410,8 +410,8 @@ Friend Class SecondsHandler
       Case Keys.Enter
         If Not m_sTyped = "" Then
           If m_Mode = ModeEnum.Unknown Then
-            ' If parsing fails, control jumps to L0, which discards the entry and the mode.
-            On Error GoTo L0
+            ' If parsing fails, control jumps to BadValue, which discards the entry and the mode.
+            On Error GoTo BadValue
             Dim ToChange As TimeSpan = GetTypedAsTimespan()
             On Error GoTo 0
             m_sTyped = ""
@@ -430,7 +430,7 @@ Friend Class SecondsHandler
     End Select
     Exit Sub
 
-L0:
+BadValue:
     m_sTyped = ""
     m_Mode = ModeEnum.Unknown
   End Sub
@@ -446,12 +446,12 @@ L0:
     Dim TheString As String
     If TheSplitLength > 0 AndAlso TheSplitLength < 3 Then
       TheString = sSplit(0)
-      On Error GoTo L0
-      ToReturn = CLng(Val(TheString) * 10000000)
+      On Error GoTo BadValue
+      ToReturn = CLng(Val(TheString) * TimeSpan.TicksPerSecond)
       On Error GoTo 0
       If TheSplitLength > 1 Then
         TheString = sSplit(1)
-        On Error GoTo L0
+        On Error GoTo BadValue
         ' The fraction is cut to 7 digits because that is tick resolution, then right-padded so
         ' "5" means 0.5 s.
         TheString = Left(TheString, 7)
@@ -460,7 +460,7 @@ L0:
       End If
     End If
 ' On a conversion error, whatever was accumulated so far is returned.
-L0:
+BadValue:
     Return New TimeSpan(ToReturn)
   End Function
   Private Sub DoCalculation()
@@ -471,12 +471,12 @@ L0:
       Changing = Changing.Negate()
     End If
 
-    On Error GoTo L0
+    On Error GoTo BadValue
     DoTimeCalculation(Changing)
     On Error GoTo 0
     Exit Sub
 
-L0:
+BadValue:
     m_sTyped = ""
     m_Mode = ModeEnum.Unknown
   End Sub
@@ -485,7 +485,7 @@ L0:
 
     ' An empty clock counts as zero for arithmetic.
     If Not m_TimeEmpty Then ToChange = m_oTimeKeeper.ClockTime
-    On Error GoTo L0
+    On Error GoTo BadValue
     ' On TimeSpan overflow, the entry is discarded and the time is left unchanged.
     ToChange = ToChange.Add(TimeDelta)
     On Error GoTo 0
@@ -495,7 +495,7 @@ L0:
 
     Exit Sub
 
-L0:
+BadValue:
     m_sTyped = ""
     m_Mode = ModeEnum.Unknown
   End Sub

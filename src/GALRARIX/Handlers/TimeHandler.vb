@@ -110,12 +110,12 @@ Friend Class TimeHandler
             ' to the new limit. This keeps the stored time inside the new bounds before running
             ' resumes.
             If Value <> m_oTimeKeeper.Direction Then
-                Dim TheRunning As Boolean = m_oTimeKeeper.Running
+                Dim WasRunning As Boolean = m_oTimeKeeper.Running
                 m_oTimeKeeper.Running = False
                 m_oTimeKeeper.ClockTime = AdjustTime(m_oTimeKeeper.ClockTime)
                 m_oTimeKeeper.Direction = Value
                 m_oTimeKeeper.ClockTime = AdjustTime(m_oTimeKeeper.ClockTime)
-                m_oTimeKeeper.Running = TheRunning
+                m_oTimeKeeper.Running = WasRunning
             End If
         End Set
     End Property
@@ -242,38 +242,38 @@ Friend Class TimeHandler
             Case TimeModeEnum.HoursMinutes
                 ' The divisor is TicksPerMinute, so this value counts whole minutes: 90 minutes
                 ' gives "1:30".
-                Dim HundredthSeconds As Long = TTLEDTTRoundTime(TheTime, TimeSpan.TicksPerMinute, TheDirection)
-                Rv &= CStr(HundredthSeconds \ 60)
+                Dim RoundedTime As Long = RoundTime(TheTime, TimeSpan.TicksPerMinute, TheDirection)
+                Rv &= CStr(RoundedTime \ 60)
                 Rv &= ":"
                 ' The right-hand part is padded with spaces to m_lDigitsRight characters so the
                 ' LED layout keeps a fixed width.
-                Rv &= (HundredthSeconds Mod 60).ToString.PadLeft(2, "0"c).PadRight(CInt(m_lDigitsRight), " "c)
+                Rv &= (RoundedTime Mod 60).ToString.PadLeft(2, "0"c).PadRight(CInt(m_lDigitsRight), " "c)
             Case Else
                 ' Two decimals give a precision of 100 and a divisor of 100,000 ticks, so 12.34 s
                 ' becomes 1234 and shows "12.34".
                 DecimalPrecision = CLng(10 ^ m_lDecimalsUnderMinute)
-                If TTLEDTTShowDecimals(TheDirection, TheTime, DecimalPrecision) Then
-                    Dim HundredthSeconds As Long = TTLEDTTRoundTime(TheTime, TimeSpan.TicksPerSecond \ DecimalPrecision, TheDirection)
-                    Rv &= CStr(HundredthSeconds \ DecimalPrecision)
+                If ShowDecimals(TheDirection, TheTime, DecimalPrecision) Then
+                    Dim RoundedTime As Long = RoundTime(TheTime, TimeSpan.TicksPerSecond \ DecimalPrecision, TheDirection)
+                    Rv &= CStr(RoundedTime \ DecimalPrecision)
                     Rv &= "."
-                    Rv &= (HundredthSeconds Mod DecimalPrecision).ToString.PadLeft(CInt(m_lDecimalsUnderMinute), "0"c).PadRight(CInt(m_lDigitsRight), " "c)
+                    Rv &= (RoundedTime Mod DecimalPrecision).ToString.PadLeft(CInt(m_lDecimalsUnderMinute), "0"c).PadRight(CInt(m_lDigitsRight), " "c)
                 Else
-                    Dim HundredthSeconds As Long = TTLEDTTRoundTime(TheTime, TimeSpan.TicksPerSecond, TheDirection)
-                    Rv &= CStr(HundredthSeconds \ 60)
+                    Dim RoundedTime As Long = RoundTime(TheTime, TimeSpan.TicksPerSecond, TheDirection)
+                    Rv &= CStr(RoundedTime \ 60)
                     Rv &= ":"
-                    Rv &= (HundredthSeconds Mod 60).ToString.PadLeft(2, "0"c).PadRight(CInt(m_lDigitsRight), " "c)
+                    Rv &= (RoundedTime Mod 60).ToString.PadLeft(2, "0"c).PadRight(CInt(m_lDigitsRight), " "c)
                 End If
         End Select
         Return Rv
     End Function
-    Private Function TTLEDTTShowDecimals(ByVal Direction As TimeKeeper.CountDirectionEnum, ByVal DisplayTime As TimeSpan, ByVal DecimalPrecision As Long) As Boolean
+    Private Function ShowDecimals(ByVal Direction As TimeKeeper.CountDirectionEnum, ByVal DisplayTime As TimeSpan, ByVal DecimalPrecision As Long) As Boolean
         If m_lDecimalsUnderMinute < 1 Then Return False
         If Direction = TimeKeeper.CountDirectionEnum.Down Then
             ' Counting down, decimals start only once the rounded-up value is under 60. With one
             ' decimal, 59.95 s still shows 1:00, and 59.9 s shows 59.9.
-            TTLEDTTShowDecimals = DisplayTime.TotalSeconds <= 60 - 1 / DecimalPrecision
+            ShowDecimals = DisplayTime.TotalSeconds <= 60 - 1 / DecimalPrecision
         Else
-            TTLEDTTShowDecimals = DisplayTime.TotalSeconds < 60
+            ShowDecimals = DisplayTime.TotalSeconds < 60
         End If
     End Function
     ''' <summary>
@@ -281,7 +281,7 @@ Friend Class TimeHandler
     ''' reaches zero. With TickDivisor 10,000,000, 0.4 s gives (4,000,000 + 9,999,999) \ 10,000,000
     ''' = 1.
     ''' </summary>
-    Private Function TTLEDTTRoundTime(ByVal DisplayTime As TimeSpan, ByVal TickDivisor As Long, ByVal Direction As TimeKeeper.CountDirectionEnum) As Long
+    Private Function RoundTime(ByVal DisplayTime As TimeSpan, ByVal TickDivisor As Long, ByVal Direction As TimeKeeper.CountDirectionEnum) As Long
         Dim TotalTicks As Long = DisplayTime.Ticks
         If Direction = TimeKeeper.CountDirectionEnum.Down Then
             ' If the addition overflows, the error is skipped and TotalTicks stays unrounded.
@@ -344,8 +344,7 @@ Friend Class TimeHandler
                                     On Error GoTo 0
                                 End If
                         End Select
-                        Dim Temp As New TimeSpan(TotalTime)
-                        ChangeTime(Temp, TimeChangingReason.UserEntry, TimeChangedReason.UserEntry)
+                        ChangeTime(New TimeSpan(TotalTime), TimeChangingReason.UserEntry, TimeChangedReason.UserEntry)
                     End If
                     m_sTyped = ""
                 End If
