@@ -3,10 +3,10 @@ Option Strict On
 
 Namespace GALRARIX.Handlers
     ''' <summary>
-    ''' Handles various GALRARIX.LED.LEDNumeric controls based on a List of values.
+    ''' Handles various MD.LED.LEDNumber controls based on a List of values.
     ''' </summary>
     ''' <remarks>
-    ''' An object of this type takes over the event handling of a list of GALRARIX.LED.LEDNumeric controls, assesses the input
+    ''' An object of this type takes over the event handling of a list of MD.LED.LEDNumber controls, assesses the input
     ''' and redirects it to register a normalised input safely.
     ''' </remarks>
     Friend Class ListHandler
@@ -49,7 +49,7 @@ Namespace GALRARIX.Handlers
         ''' Creates an instance of a List Handler
         ''' </summary>
         ''' <param name="ListItems">The initial list of strings to be handled</param>
-        ''' <param name="CanClear">Whether all the GALRARIX.LED.LEDNumber controls can be blanked</param>
+        ''' <param name="CanClear">Whether all the MD.LED.LEDNumber controls can be blanked</param>
         ''' <param name="UpDownKeysIncrementDecrement">Whether the UP/DOWN keys will Increment/Decrement the value</param>
         Public Sub New(ByVal ListItems() As String, _
                         ByVal CanClear As Boolean, _
@@ -146,7 +146,7 @@ Namespace GALRARIX.Handlers
 
         ''' <summary>Sets or gets list of items the code will handle.</summary>
         ''' <remarks>If the current Value is not present in the new list then the Value will revert to the first item in the list
-        ''' and a change of value event may fire. The GALRARIX.LED.LEDNumer display will also change to reflefect this.</remarks>
+        ''' and a change of value event may fire. The MD.LED.LEDNumber display will also change to reflefect this.</remarks>
         ''' <exception cref="Exception"></exception>
         Public Property ListItems() As String()
             Get
@@ -197,7 +197,7 @@ Namespace GALRARIX.Handlers
             RaiseEvent ValueChanged(NewValue, ChangedReason)
         End Sub
 
-        ''' <summary>Updates the display of all the LED.LEDNumber controls to the current value.</summary>
+        ''' <summary>Updates the display of all the MD.LED.LEDNumber controls to the current value.</summary>
         Private Sub UpdateDisplay()
             Dim oTheNumber As MD.LED.LEDNumber
 
@@ -228,7 +228,7 @@ Namespace GALRARIX.Handlers
         End Sub
 
 
-        ''' <summary>Determines if a passed in value is good for display in our GALRARIX.LED.LEDNumeric controls.</summary>
+        ''' <summary>Determines if a passed in value is good for display in our MD.LED.LEDNumber controls.</summary>
         ''' <remarks>The test is based on if the value is in the List, or it is an empty string and
         ''' the m_CanClear value was set to true when created.</remarks>
         Private Function IsValueValid(ByVal NewValue As String) As Boolean

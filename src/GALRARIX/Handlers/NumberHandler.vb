@@ -3,9 +3,9 @@ Option Strict On
 
 Namespace GALRARIX.Handlers
     ''' <summary>
-    ''' Handles various GALRARIX.LED.LEDNumeric controls based on long values.
+    ''' Handles various MD.LED.LEDNumber controls based on long values.
     ''' </summary>
-    ''' <remarks>An object of this type takes over the event handling of a list of GALRARIX.LED.LEDNumeric controls, assesses the input
+    ''' <remarks>An object of this type takes over the event handling of a list of MD.LED.LEDNumber controls, assesses the input
     ''' and redirects it to register a normalised input safely.</remarks>
     Friend Class NumberHandler
 
@@ -68,12 +68,12 @@ Namespace GALRARIX.Handlers
         ''' </summary>
         ''' <param name="Min">The minimum value allowwed by the numerci controls</param>
         ''' <param name="Max">The maximum value allowwed by the numerci controls</param>
-        ''' <param name="CanClear">Whether we can blank the LEDNumeric controls</param>
+        ''' <param name="CanClear">Whether we can blank the LEDNumber controls</param>
         ''' <param name="UpDownKeysIncrementDecrement">Whether Up/DOWN key presses act as Increment/Decrement functions</param>
-        ''' <param name="MultiDigitCalc">Whether we can type multi-digit values into the LED.LEDNumeric controls.</param>
-        ''' <remarks>If more than 1 LED.LEDnumeric control is active then they all auto-update in unison.
+        ''' <param name="MultiDigitCalc">Whether we can type multi-digit values into the MD.LED.LEDNumber controls.</param>
+        ''' <remarks>If more than 1 MD.LED.LEDNumber control is active then they all auto-update in unison.
         ''' Any value changes are notified via events.
-        ''' Events libe Up/Down will change the [Value] property (hence will update the LED.LEDnumeric).</remarks>
+        ''' Events libe Up/Down will change the [Value] property (hence will update the MD.LED.LEDNumber).</remarks>
         Public Sub New(ByVal Min As Long, _
                         ByVal Max As Long, _
                         ByVal CanClear As Boolean, _
@@ -219,7 +219,7 @@ Namespace GALRARIX.Handlers
             RaiseEvent ValueChanged(NewValue, ChangedReason)
         End Sub
 
-        ''' <summary>Updates the display of all the LED.LEDNumber controls to the current value.</summary>
+        ''' <summary>Updates the display of all the MD.LED.LEDNumber controls to the current value.</summary>
         Private Sub UpdateDisplay()
             Dim oTheNumber As MD.LED.LEDNumber
 
@@ -229,7 +229,7 @@ Namespace GALRARIX.Handlers
 
         End Sub
 
-        ''' <summary>Determines if a passed in value is good for display in our GALRARIX.LED.LEDNumeric controls.</summary>
+        ''' <summary>Determines if a passed in value is good for display in our MD.LED.LEDNumber controls.</summary>
         ''' <remarks>The test is based on if the value is in the Min/Max range, It is an empty string and
         ''' the m_CanClear value was set to true when created.</remarks>
         Private Function IsValueValid(ByVal NewValue As String) As Boolean
