@@ -42,7 +42,7 @@ Public Class OptionsTests
             oDialog.btnOk.PerformClick()
             Assert.True(oDialog.IsDisposed)
             Dim oLoaded As New OptionStore
-            oLoaded.LoadFromRegistry("Soccer Scoreboard Pro")
+            oLoaded.LoadFromRegistry(cAppName)
             For Each oStore As OptionStore In New OptionStore() {SBOptions, oLoaded}
                 Assert.Equal(Keys.F6, oStore.Key("NewGame"))
                 Assert.Equal(Color.Blue.ToArgb, oStore.Color("Scores").ToArgb)
@@ -55,7 +55,7 @@ Public Class OptionsTests
             oDialog.tsTeamNameHome.Text = "Falcons"
             oDialog.ksNewGame.KeyCode = Keys.F9
             oDialog.btnCancel.PerformClick()
-            oLoaded.LoadFromRegistry("Soccer Scoreboard Pro")
+            oLoaded.LoadFromRegistry(cAppName)
             For Each oStore As OptionStore In New OptionStore() {SBOptions, oLoaded}
                 Assert.Equal("Eagles", oStore.Text("TeamNameHome"))
                 Assert.Equal(Keys.F6, oStore.Key("NewGame"))

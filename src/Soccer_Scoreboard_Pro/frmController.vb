@@ -91,7 +91,7 @@ Partial Class frmController
         ' change the size, so later stretching scales from the original proportions.
         m_oStretch = New Stretch(Me, Nothing)
         m_oStretch.RecordProps()
-        m_oWindowState = New WindowState("Soccer Scoreboard Pro", cWindowName, Me)
+        m_oWindowState = New WindowState(cAppName, cWindowName, Me)
         ' The saved position and size are only restored when SaveWindowState() returns True.
         If SaveWindowState() Then
             m_oWindowState.Load()

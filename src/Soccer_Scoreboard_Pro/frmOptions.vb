@@ -21,7 +21,7 @@ Friend Class frmOptions
 
     End Sub
 
-    Private Sub TextSelect4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsTitle.Load
+    Private Sub tsTitle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsTitle.Load
 
     End Sub
 
@@ -32,7 +32,7 @@ Friend Class frmOptions
     Private Sub frmOptions_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If Me.DialogResult = Windows.Forms.DialogResult.OK Then
             SBOptions.Copy(PageOptionStore)
-            SBOptions.SaveToRegistry("Soccer Scoreboard Pro")
+            SBOptions.SaveToRegistry(cAppName)
         End If
 
         ' Disposing here means this instance cannot be shown again. Each time the dialog is opened
@@ -253,7 +253,7 @@ Friend Class frmOptions
         PageOptionStore.Picture("ScoreboardPicture") = NewPicture
     End Sub
 
-    Private Sub csShotClockTime_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles csSaves.Load
+    Private Sub csSaves_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles csSaves.Load
 
     End Sub
 
