@@ -3,7 +3,7 @@ Imports MD.Timing
 Imports Soccer_Scoreboard_Pro
 
 ''' <summary>
-''' The jobs of the program, tried on the scoreboard and, behind the licence check, on the control
+''' What a user does with the program, tried on the scoreboard and, behind the licence check, on the control
 ''' screen, through the keys, buttons and menus that a user works.
 ''' </summary>
 Public Class ScoreboardTests

@@ -77,24 +77,24 @@ Namespace MD.Common
         ''' Puts the frame around the selected element, or hides it when there is nothing to show.
         ''' </summary>
         Private Sub PlaceFrame()
-            Dim lWidth As Integer = CInt(Math.Round(m_lThickness * m_fThicknessProportion))
-            If m_oElement Is Nothing OrElse m_HideHighlight OrElse lWidth <= 0 _
+            Dim iWidth As Integer = CInt(Math.Round(m_lThickness * m_fThicknessProportion))
+            If m_oElement Is Nothing OrElse m_HideHighlight OrElse iWidth <= 0 _
                OrElse m_oElement.Parent Is Nothing OrElse m_oElement.Parent IsNot Parent Then
                 Visible = False
                 Exit Sub
             End If
 
             Dim oBounds As Rectangle = m_oElement.Bounds
-            oBounds.Inflate(lWidth, lWidth)
+            oBounds.Inflate(iWidth, iWidth)
             Bounds = oBounds
 
             ' Moving a control to an index first takes it out of the list, which shifts the
             ' element's index down by one when the frame was in front of it.
-            Dim lElementIndex As Integer = Parent.Controls.GetChildIndex(m_oElement)
-            If Parent.Controls.GetChildIndex(Me) < lElementIndex Then
-                Parent.Controls.SetChildIndex(Me, lElementIndex)
+            Dim iElementIndex As Integer = Parent.Controls.GetChildIndex(m_oElement)
+            If Parent.Controls.GetChildIndex(Me) < iElementIndex Then
+                Parent.Controls.SetChildIndex(Me, iElementIndex)
             Else
-                Parent.Controls.SetChildIndex(Me, lElementIndex + 1)
+                Parent.Controls.SetChildIndex(Me, iElementIndex + 1)
             End If
             Visible = True
         End Sub

@@ -45,8 +45,7 @@ Namespace MD.Timing
             Set(ByVal value As Boolean)
                 If value = m_oWatch.IsRunning Then Return
                 ' The elapsed time is folded into the base time, so the clock keeps its place.
-                Dim oNow As TimeSpan = ClockTime
-                m_oBaseTime = oNow
+                m_oBaseTime = ClockTime
                 m_oWatch.Reset()
                 If value Then m_oWatch.Start()
             End Set
