@@ -3,8 +3,8 @@ Imports MD.Timing
 Imports Soccer_Scoreboard_Pro
 
 ''' <summary>
-''' What a user does with the program, tried on the scoreboard and, behind the licence check, on the control
-''' screen, through the keys, buttons and menus that a user works.
+''' What a user does with the program, tried on the scoreboard and, behind the licence check, on
+''' the control screen, through the keys, buttons and menus that a user works.
 ''' </summary>
 Public Class ScoreboardTests
 
